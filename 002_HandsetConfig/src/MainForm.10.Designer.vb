@@ -1,0 +1,53 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CbxTimeZone As System.Windows.Forms.ComboBox
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents txtSOSCall As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents chkStateSMSonSOSCall As System.Windows.Forms.CheckBox
+    Friend WithEvents UpDownSOSPushDelay As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents cbxAudioMuting As System.Windows.Forms.ComboBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents UpDownWatchmenIntervalTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents UpDownWatchmenDistance As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents TxtFirmwareHash As System.Windows.Forms.TextBox
+    Friend WithEvents UpDownPosDownAlarm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownNoMotionAlarm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownTimeAlarm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownPreAlarm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownFacilityID As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownMotionSensitivity As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownPosDownAngle As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblFacilityID As System.Windows.Forms.Label
+    Friend WithEvents UpDownResetAlarmBlackButtonPushTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents txtTimeStamp As System.Windows.Forms.TextBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents txtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents UpDownSOSEscalate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents ChkOverrideSMSC As System.Windows.Forms.CheckBox
+    Friend WithEvents UpDownTimeLimitNoService As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents BtnSendConfigAll As System.Windows.Forms.Button
+    Friend WithEvents UpDownBeaconBlockFilter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkStopScrolling As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents txtSUPLServer As System.Windows.Forms.TextBox
+    Friend WithEvents txtSUPLPort As System.Windows.Forms.TextBox
+    Friend WithEvents grpboxEcoMode As System.Windows.Forms.GroupBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDownEcoNetworkID As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkUseEcoMode As System.Windows.Forms.CheckBox
+End Class

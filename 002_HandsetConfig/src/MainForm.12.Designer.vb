@@ -1,0 +1,55 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtGeoFencingGPSLat3 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingRange3 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingGPSLong3 As System.Windows.Forms.TextBox
+    Friend WithEvents CBXGeoFencingReason3 As System.Windows.Forms.ComboBox
+    Friend WithEvents LblGeoFencingLat3 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingBeacon3 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingBeaconID3 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingRange4 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingRange4 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingGPSLong4 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingLong4 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingGPSLat4 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingLat4 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingBeacon4 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingBeaconID4 As System.Windows.Forms.Label
+    Friend WithEvents CBXGeoFencingReason4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents CBXGeoFencingTyp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingRange5 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingRange5 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingGPSLong5 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingLong5 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingGPSLat5 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingLat5 As System.Windows.Forms.Label
+    Friend WithEvents TxtGeoFencingBeacon5 As System.Windows.Forms.TextBox
+    Friend WithEvents LblGeoFencingBeaconID5 As System.Windows.Forms.Label
+    Friend WithEvents CBXGeoFencingReason5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents CBXGeoFencingTyp5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents ChkDeviceIsEco As CheckBox
+    Friend WithEvents GroupBox20 As GroupBox
+    Friend WithEvents GroupBox19 As GroupBox
+    Friend WithEvents LblSensortestInterval As Label
+    Friend WithEvents NumUpDownIntervalSensortest As NumericUpDown
+    Friend WithEvents Label109 As Label
+    Friend WithEvents NumUpDownRedButtonPushDelay As NumericUpDown
+    Friend WithEvents GroupBox22 As GroupBox
+    Friend WithEvents GroupBox21 As GroupBox
+    Friend WithEvents GroupBox23 As GroupBox
+    Friend WithEvents TabPhoneBookVoice As TabPage
+    Friend WithEvents GroupBox24 As GroupBox
+    Friend WithEvents TabPhoneBookSMS As TabPage
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents ChkGreenButton1 As CheckBox
+    Friend WithEvents ChkBlackButton1 As CheckBox
+    Friend WithEvents TXTPhonebookVoiceSlot2 As TextBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents ChkCenter1 As CheckBox
+End Class

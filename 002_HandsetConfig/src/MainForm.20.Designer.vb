@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ChkRouteDeviceLost As CheckBox
+    Friend WithEvents ListBox1 As ListBox
+    Friend WithEvents CbxVoiceCallSpamFilter As ComboBox
+    Friend WithEvents Label47 As Label
+    Friend WithEvents CbxHostageMuteMode As ComboBox
+    Friend WithEvents Label48 As Label
+    Friend WithEvents ChkProgressKX9 As CheckBox
+    Friend WithEvents ChkProgressKX8 As CheckBox
+    Friend WithEvents ChkProgressKX7 As CheckBox
+    Friend WithEvents ChkProgressKX6 As CheckBox
+    Friend WithEvents ChkProgressKX5 As CheckBox
+    Friend WithEvents ChkProgressKX4 As CheckBox
+    Friend WithEvents ChkProgressKX3 As CheckBox
+    Friend WithEvents ChkProgressKX2 As CheckBox
+    Friend WithEvents ChkProgressKX1 As CheckBox
+    Friend WithEvents ChkProgressKXS As CheckBox
+    Friend WithEvents ChkProgressKXP13 As CheckBox
+    Friend WithEvents ChkProgressKXP7 As CheckBox
+    Friend WithEvents ChkProgressKXP1 As CheckBox
+    Friend WithEvents ChkRouteAlarmReset As CheckBox
+    Friend WithEvents ChkProgressKXVC As CheckBox
+    Friend WithEvents ChkProgressKXF As CheckBox
+    Friend WithEvents ChkProgressGIT As CheckBox
+    Friend WithEvents ChkProgressKXG As CheckBox
+    Friend WithEvents ChkProgressKXA1 As CheckBox
+    Friend WithEvents ChkProgressKXC2 As CheckBox
+    Friend WithEvents ChkProgressKXC1 As CheckBox
+    Friend WithEvents ChkProgressKXT As CheckBox
+    Friend WithEvents NumUpDownAutomaticSwitchon As NumericUpDown
+    Friend WithEvents Label65 As Label
+    Friend WithEvents TabPhonebookVoiceBox As TabPage
+    Friend WithEvents FlowLayoutPanel34 As FlowLayoutPanel
+    Friend WithEvents TXTPhonebookVoiceBoxSlot1 As TextBox
+    Friend WithEvents NumUpDownPhonebookVoiceboxNumber1 As NumericUpDown
+    Friend WithEvents CbxPhonebookVoiceBoxMode1 As ComboBox
+    Friend WithEvents GrpVoiceBoxDetection As GroupBox
+    Friend WithEvents FlowLayoutPanel36 As FlowLayoutPanel
+    Friend WithEvents TXTPhonebookVoiceBoxSlot3 As TextBox
+    Friend WithEvents CbxPhonebookVoiceBoxMode3 As ComboBox
+    Friend WithEvents NumUpDownPhonebookVoiceboxNumber3 As NumericUpDown
+    Friend WithEvents FlowLayoutPanel35 As FlowLayoutPanel
+    Friend WithEvents TXTPhonebookVoiceBoxSlot2 As TextBox
+    Friend WithEvents CbxPhonebookVoiceBoxMode2 As ComboBox
+    Friend WithEvents NumUpDownPhonebookVoiceboxNumber2 As NumericUpDown
+    Friend WithEvents FlowLayoutPanel38 As FlowLayoutPanel
+    Friend WithEvents TXTPhonebookVoiceBoxSlot5 As TextBox
+    Friend WithEvents CbxPhonebookVoiceBoxMode5 As ComboBox
+    Friend WithEvents NumUpDownPhonebookVoiceboxNumber5 As NumericUpDown
+    Friend WithEvents FlowLayoutPanel37 As FlowLayoutPanel
+    Friend WithEvents TXTPhonebookVoiceBoxSlot4 As TextBox
+    Friend WithEvents CbxPhonebookVoiceBoxMode4 As ComboBox
+    Friend WithEvents NumUpDownPhonebookVoiceboxNumber4 As NumericUpDown
+End Class

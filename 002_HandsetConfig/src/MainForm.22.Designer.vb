@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label105 As Label
+    Friend WithEvents Label104 As Label
+    Friend WithEvents UpDownDTMFTimeMachine As NumericUpDown
+    Friend WithEvents UpDownDTMFTimeHuman As NumericUpDown
+    Friend WithEvents TxtClassInformation As TextBox
+    Friend WithEvents TxtClassWantedAlarmsHoldups As TextBox
+    Friend WithEvents TxtClassWantedAlarmsAccidents As TextBox
+    Friend WithEvents TxtClassAutomaticAlarmsHoldups As TextBox
+    Friend WithEvents TxtClassAutomaticAlarmsAccidents As TextBox
+    Friend WithEvents GrpPlaceholderR As GroupBox
+    Friend WithEvents ChkProgressKXD As CheckBox
+    Friend WithEvents Label106 As Label
+    Friend WithEvents Label85 As Label
+    Friend WithEvents Label81 As Label
+    Friend WithEvents Label73 As Label
+    Friend WithEvents Label67 As Label
+    Friend WithEvents ChkProgressKXB As CheckBox
+    Friend WithEvents GrpPanicButton As GroupBox
+    Friend WithEvents CbxHowToReactToPanicButtons As ComboBox
+    Friend WithEvents CbxReactToPanicButtons As ComboBox
+    Friend WithEvents TxtPanicSerial5 As TextBox
+    Friend WithEvents TxtPanicSerial4 As TextBox
+    Friend WithEvents TxtPanicSerial3 As TextBox
+    Friend WithEvents TxtPanicSerial2 As TextBox
+    Friend WithEvents TxtPanicSerial1 As TextBox
+    Friend WithEvents ChkForwardPanicButtonBatteryEmpty As CheckBox
+    Friend WithEvents Label107 As Label
+    Friend WithEvents Label110 As Label
+    Friend WithEvents Label115 As Label
+    Friend WithEvents Label114 As Label
+    Friend WithEvents Label113 As Label
+    Friend WithEvents Label112 As Label
+    Friend WithEvents Label111 As Label
+    Friend WithEvents ChkRoutePanicButton As CheckBox
+    Friend WithEvents CbxModemType As ComboBox
+    Friend WithEvents Label116 As Label
+    Friend WithEvents ChkSwitchOnWithRedButton As CheckBox
+    Friend WithEvents LblAttentionLiveCheckVoice As Label
+    Friend WithEvents LblAttentionAlarmRouting As Label
+    Friend WithEvents TemplateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SearchTemplateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LoadTemplateOnStartupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResetAllValuesToTemplateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFileDialog2 As OpenFileDialog
+    Friend WithEvents ResetAllToDefaultToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ChkRouteGreenButton As CheckBox
+    Friend WithEvents ChkRouteBlackButton As CheckBox
+End Class

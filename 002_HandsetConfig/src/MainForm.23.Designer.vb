@@ -1,0 +1,53 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ChkRouteDeviceOutOfCharger As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkRouteDeviceInCharger As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkKeepISMOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkRouteEscapeAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents UpDownEscapeInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpDownEscapeTimeout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents TabInternetISM As System.Windows.Forms.TabPage
+    Friend WithEvents grpBoxAdvPhonebook1 As System.Windows.Forms.GroupBox
+    Friend WithEvents LblAlarmViaISMNeedsEcoMode As System.Windows.Forms.Label
+    Friend WithEvents txtAlarmHTTP As System.Windows.Forms.TextBox
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents cbxISMGatewayLang As System.Windows.Forms.ComboBox
+    Friend WithEvents UpDownISMGatewayPrio As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbxISMGatewayType As System.Windows.Forms.ComboBox
+    Friend WithEvents cbxHTTPLang As System.Windows.Forms.ComboBox
+    Friend WithEvents UpDownHTTPPrio As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbxHTTPType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents cbxTCPLang As System.Windows.Forms.ComboBox
+    Friend WithEvents UpDownTCPPrio As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbxTCPType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAlarmTCP As System.Windows.Forms.TextBox
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents ChkProgressKXA2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents TxtFirmwareDate As System.Windows.Forms.TextBox
+    Friend WithEvents UpDownLossAlarm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UpdateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FelsenmeerWikiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GrpGPRSAPN As GroupBox
+    Friend WithEvents txtGPRSAPN As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents GrpAutoAPN As GroupBox
+    Friend WithEvents TxtAutomaticAPN As TextBox
+    Friend WithEvents Label121 As Label
+    Friend WithEvents GrpManualAPN As GroupBox
+    Friend WithEvents ChkUseManualAPNOnly As CheckBox
+    Friend WithEvents TxtManualAPNConState As TextBox
+    Friend WithEvents TxtAutoAPNConState As TextBox
+    Friend WithEvents Label123 As Label
+    Friend WithEvents Label122 As Label
+    Friend WithEvents TxtManualAPNPassword As TextBox
+    Friend WithEvents TxtManualAPNUsername As TextBox
+    Friend WithEvents Label124 As Label
+    Friend WithEvents TxtAPNDBDate As TextBox
+    Friend WithEvents CbxSelectedISMHandset As ComboBox
+End Class

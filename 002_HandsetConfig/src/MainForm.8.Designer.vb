@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTerminalbox As TextBox
+    Friend WithEvents BtnSendConfig As Button
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabGeneral As TabPage
+    Friend WithEvents TabModem As TabPage
+    Friend WithEvents txtDeviceName As TextBox
+    Friend WithEvents txtOwnDeviceNumber As TextBox
+    Friend WithEvents txtNewPassword As TextBox
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripProgressBar1 As ToolStripProgressBar
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents stripModemBusy As ToolStripStatusLabel
+    Friend WithEvents BtnDeleteConfig As Button
+    Friend WithEvents BtnReadConfig As Button
+    Friend WithEvents TxtConfigDestinationNumber As TextBox
+    Friend WithEvents TabPhonebookCommon As TabPage
+    Friend WithEvents txtSMSDestination As TextBox
+    Friend WithEvents chkUseSameNumber As CheckBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents chkSwitchOffSMS As CheckBox
+    Friend WithEvents chkSwitchOnSMS As CheckBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents NumUpDownSMS4Call As NumericUpDown
+    Friend WithEvents Label7 As Label
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents TabLocation As TabPage
+    Friend WithEvents Label8 As Label
+    Friend WithEvents cbxGPSMode As ComboBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents cbxBeaconMode As ComboBox
+    Friend WithEvents txtBlackbuttonVoicecall As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents txtGreenbuttonVoicecall As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtRedbuttonVoicecall As TextBox
+    Friend WithEvents TabAutomaticAlarms As TabPage
+    Friend WithEvents LblPreAlarm As Label
+    Friend WithEvents LblTimeAlarm As Label
+    Friend WithEvents LblNonMotion As Label
+    Friend WithEvents LblPosDown As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents cbxBeaconFilter As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents cbxComPorts As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents txtPINModem As TextBox
+    Friend WithEvents BtnInitModem As Button
+End Class

@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LoadConfigToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveConfigToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LblAlarmReset As Label
+    Friend WithEvents cbxResetAlarm As ComboBox
+    Friend WithEvents TxtDeviceSerialNumber As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents UpDownAutoHookUp As NumericUpDown
+    Friend WithEvents Label51 As Label
+    Friend WithEvents GroupBox10 As GroupBox
+    Friend WithEvents ChkUseAdvPhonebook As CheckBox
+    Friend WithEvents TabPlainTextBeacons As TabPage
+    Friend WithEvents chkUsePlaintextBeacons As CheckBox
+    Friend WithEvents txtPlainTextBeacon10ID As TextBox
+    Friend WithEvents txtPlainTextBeacon9ID As TextBox
+    Friend WithEvents txtPlainTextBeacon8ID As TextBox
+    Friend WithEvents txtPlainTextBeacon7ID As TextBox
+    Friend WithEvents txtPlainTextBeacon6ID As TextBox
+    Friend WithEvents txtPlainTextBeacon5ID As TextBox
+    Friend WithEvents txtPlainTextBeacon4ID As TextBox
+    Friend WithEvents txtPlainTextBeacon3ID As TextBox
+    Friend WithEvents txtPlainTextBeacon2ID As TextBox
+    Friend WithEvents txtPlainTextBeacon1ID As TextBox
+    Friend WithEvents txtPlainTextBeacon1Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon10Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon9Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon8Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon7Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon6Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon5Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon4Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon3Plaintext As TextBox
+    Friend WithEvents txtPlainTextBeacon2Plaintext As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents grpBoxPlainTextBeacons As GroupBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Label60 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label55 As Label
+    Friend WithEvents Label63 As Label
+    Friend WithEvents Label62 As Label
+    Friend WithEvents Label61 As Label
+    Friend WithEvents SavePDFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveFileDialogPDF As SaveFileDialog
+End Class
