@@ -6,7 +6,7 @@ Public Class MainForm
     ''' Must match the configuration program's application name, or a different registry key gets
     ''' written.
     ''' </summary>
-    Const myAppname As String = "CyvobexConfig"
+    Const myAppname As String = "IxsavelHandsetConfig"
 
     Private Sub btnDeleteRegEntry_Click(sender As Object, e As EventArgs) Handles btnDeleteRegEntry.Click
         Try
