@@ -3,6 +3,7 @@ Public Enum MessageType
     Command
     InitCommand             'InitCommand do not complete the command buffer with "<CR>"
     RevokeModem
+    Received = Answer       'every line the modem sends
 End Enum
 
 ''' <summary>

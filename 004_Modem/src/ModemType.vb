@@ -7,4 +7,6 @@ Public Enum ModemType
     Wavecom
     HuaweiE303
     TelitHE910
+    ISMS100 = GL6110
+    TELIT = GL8200
 End Enum

@@ -30,6 +30,7 @@ Enum InitState
     WAIT_FOR_CNMI_REPLY
     WAIT_FOR_CPMS_REPLY
     INIT_READY
+    WAIT_FOR_ATE1_RESULT
 End Enum
 
 Enum SendSMSState
