@@ -231,9 +231,10 @@ Partial Public Class MainForm
         AutoUpdate.DoCheckForUpdate(String.Format("{0}{1}", AutoUpdateWebAdress, AutoUpdateVersionCheckFile))
     End Sub
 
-    Private Sub IxsavelWikiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IxsavelWikiToolStripMenuItem.Click
+    Private Sub IxsavelWikiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FelsenmeerWikiToolStripMenuItem.Click
         Dim WikiLink As Process = New Process
         WikiLink.StartInfo.FileName = WikiPage
+        If System.Environment.OSVersion.Platform = PlatformID.Unix Then WikiLink.StartInfo.FileName = "xdg-open" : WikiLink.StartInfo.Arguments = WikiPage
         WikiLink.Start()
     End Sub
 

@@ -22,6 +22,13 @@ Public Class WritePDF
     ''' </summary>
     Private PageNumber As Integer = 1
     ''' <summary>
+    ''' Under Mono PDFsharp cannot read font data through GDI, so "Arial" comes from its
+    ''' metric-compatible Liberation Sans (Debian package fonts-liberation).
+    ''' </summary>
+    Shared Sub New()
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New LiberationSansFontResolver
+    End Sub
+    ''' <summary>
     ''' Returns True only when the file was written. Any exception from Save is caught and reported
     ''' as False, so the caller gets no exception detail. Sections appear on the sheet in the order
     ''' they are called here.
@@ -32,7 +39,7 @@ Public Class WritePDF
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
         ' The height of the normal font drives all vertical spacing, including the gaps around
         ' headers. Changing font_normal rescales the whole layout.
-        Dim leadingspace As Double = font_normal.GetHeight(gfx)
+        Dim leadingspace As Double = font_normal.GetHeight()
         document.Info.Title = "Configuration sheet Cyvobex"
         ' X and Y are Integer while the spacing is Double, so each y += rounds to a whole point.
         ' For a line height of 9.2, Y goes from 10 to 28.4, which is stored as 28. X = 70 matches
@@ -836,4 +843,19 @@ Public Class WritePDF
         WriteNormalLine(ls, x, y, gfx, str)
 
     End Sub
+End Class
+
+''' <summary>
+''' Hands PDFsharp the regular face of Liberation Sans for every family; bold and italic are simulated.
+''' </summary>
+Public Class LiberationSansFontResolver
+    Implements PdfSharp.Fonts.IFontResolver
+
+    Public Function ResolveTypeface(familyName As String, isBold As Boolean, isItalic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
+        Return New PdfSharp.Fonts.FontResolverInfo("LiberationSans-Regular", isBold, isItalic)
+    End Function
+
+    Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
+        Return System.IO.File.ReadAllBytes("/usr/share/fonts/truetype/liberation/" & faceName & ".ttf")
+    End Function
 End Class
