@@ -45,6 +45,22 @@ Public Class ISMConfig
     End Function
 
     ''' <summary>
+    ''' Thread entries (ParameterizedThreadStart, started with an ISMConfigParameters): each posts
+    ''' the command list through SendToISM; the readback timers then poll the answers.
+    ''' </summary>
+    Public Sub Configureviaism(ByVal Parameters As Object)
+        SendToISM(Parameters)
+    End Sub
+
+    Public Sub ISMReadGITback(ByVal Parameters As Object)
+        SendToISM(Parameters)
+    End Sub
+
+    Public Sub Readconfigback(ByVal Parameters As Object)
+        SendToISM(Parameters)
+    End Sub
+
+    ''' <summary>
     ''' Returns False only when the post throws; unlike SendToISM it uses HttpClient's default
     ''' timeout. Lines that match no rule below are ignored.
     ''' </summary>

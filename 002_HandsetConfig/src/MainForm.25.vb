@@ -30,7 +30,7 @@ Partial Public Class MainForm
     Private Delegate Sub FillFromInComingMK15Delegate(ByVal MK15 As MK)
     Private Delegate Sub FillFromInComingMK16Delegate(ByVal MK16 As MK)
     Private Delegate Sub UpdateStripModemTextDelegate(ByVal [text] As String)
-    Private Delegate Sub SetKXAckOrUnackDelegate(ByVal KXAck As Handset_Config.KXAcknowledgement)
+    Private Delegate Sub SetKXAckOrUnackDelegate(ByVal KXAck As KXAcknowledgement)
     ''' <summary>
     ''' The delegates from here on are Public, so code outside MainForm can build instances of them.
     ''' Changing a signature therefore reaches beyond this form.

@@ -23,8 +23,10 @@ Public Class ParseIncommingKXData
     ''' <summary>
     ''' Returns the fields of the block named by Header, or Nothing when Text does not hold it. The
     ''' block runs to the next block's header or to the end of Text, where one closing ";" is dropped.
+    ''' Groups end with ";" (KX7, KX9, KXF, KXS), fields with ","; with GroupSize set, a group gives
+    ''' at most that many fields and its last one keeps the rest, commas included.
     ''' </summary>
-    Private Shared Function FindFields(Text As String, ReplyType As MainForm.ConfigReplyType, Header As String, Separators As String) As String()
+    Private Shared Function FindFields(Text As String, ReplyType As MainForm.ConfigReplyType, Header As String, GroupSize As Integer) As List(Of String)
         If Text Is Nothing Then Return Nothing
         Text = Text.TrimEnd(ChrW(13), ChrW(10))
         Dim Start As Integer
@@ -45,7 +47,11 @@ Public Class ParseIncommingKXData
             Body = Text.Substring(Start)
             If Body.EndsWith(";") Then Body = Body.Substring(0, Body.Length - 1)
         End If
-        Return Body.Split(Separators.ToCharArray())
+        Dim Fields As New List(Of String)
+        For Each Group As String In Body.Split(";"c)
+            Fields.AddRange(If(GroupSize = 0, Group.Split(","c), Group.Split(New Char() {","c}, GroupSize)))
+        Next
+        Return Fields
     End Function
 
     ''' <summary>
@@ -53,12 +59,12 @@ Public Class ParseIncommingKXData
     ''' (metadata order); the Boolean flags NeedsToBeSend and IsAcknowledgedFromDevice are not part
     ''' of the text. A block that is absent gives a T with its defaults.
     ''' </summary>
-    Private Shared Function SplitBlock(Of T As New)(Text As String, ReplyType As MainForm.ConfigReplyType, Header As String, Optional Separators As String = ",;") As T
+    Private Shared Function SplitBlock(Of T As New)(Text As String, ReplyType As MainForm.ConfigReplyType, Header As String, Optional GroupSize As Integer = 0) As T
         Dim Block As New T
-        Dim Fields() As String = FindFields(Text, ReplyType, Header, Separators)
+        Dim Fields As List(Of String) = FindFields(Text, ReplyType, Header, GroupSize)
         If Fields Is Nothing Then Return Block
         Dim Members() As FieldInfo = GetType(T).GetFields().Where(Function(f) f.FieldType IsNot GetType(Boolean)).OrderBy(Function(f) f.MetadataToken).ToArray()
-        For i As Integer = 0 To Math.Min(Fields.Length, Members.Length) - 1
+        For i As Integer = 0 To Math.Min(Fields.Count, Members.Length) - 1
             If Members(i).FieldType Is GetType(Integer) Then
                 Dim Number As Integer
                 If Integer.TryParse(Fields(i), Number) Then Members(i).SetValue(Block, Number)
@@ -93,17 +99,18 @@ Public Class ParseIncommingKXData
         Return SplitBlock(Of KX6)(Text, ReplyType, "KX6 ")
     End Function
 
-    ' KX7 separates its fields with ";" only: the POSIX time zone holds commas.
+    ' KX7 separates its fields with ";": the POSIX time zone holds commas.
     Public Function SplitKX7(Text As String, ReplyType As MainForm.ConfigReplyType) As KX7
-        Return SplitBlock(Of KX7)(Text, ReplyType, "KX7 ", ";")
+        Return SplitBlock(Of KX7)(Text, ReplyType, "KX7 ", 1)
     End Function
 
     Public Function SplitKX8(Text As String, ReplyType As MainForm.ConfigReplyType) As KX8
         Return SplitBlock(Of KX8)(Text, ReplyType, "KX8 ")
     End Function
 
+    ' Five groups of type, reason and location set; a GPS location set is "lat,long,range".
     Public Function SplitKX9(Text As String, ReplyType As MainForm.ConfigReplyType) As KX9
-        Return SplitBlock(Of KX9)(Text, ReplyType, "KX9 ")
+        Return SplitBlock(Of KX9)(Text, ReplyType, "KX9 ", 3)
     End Function
 
     Public Function SplitKXP1(Text As String, ReplyType As MainForm.ConfigReplyType) As KXP1
