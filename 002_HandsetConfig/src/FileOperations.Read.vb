@@ -32,13 +32,12 @@ Partial Public Class FileOperations
         Dim Parser As New ParseIncommingKXData
         Dim X As MainForm.ConfigReplyType = MainForm.ConfigReplyType.XMLFile
 
-        FillFormFromXML(Row)
-
         RaiseEvent XMLFileReadReady(Cell(Row, "SerialNumber"), Parser.SplitKX1(Cell(Row, "KX1"), X), Parser.SplitKX2(Cell(Row, "KX2"), X),
                                     Parser.SplitKX3(Cell(Row, "KX3"), X), Parser.SplitKX4(Cell(Row, "KX4"), X), Parser.SplitKX5(Cell(Row, "KX5"), X),
                                     Parser.SplitKX6(Cell(Row, "KX6"), X), Parser.SplitKX7(Cell(Row, "KX7"), X), Parser.SplitKXP1(Cell(Row, "KXP1"), X),
                                     Parser.SplitKXP7(Cell(Row, "KXP7"), X), Parser.SplitKXP13(Cell(Row, "KXP13"), X), Parser.SplitKXS(Cell(Row, "KXS"), X),
                                     Parser.SplitKXF(Cell(Row, "KXF"), X), Parser.SplitKXVC(Cell(Row, "KXVC"), X))
+        FillFormFromXML(Row)
         Return True
     End Function
 
