@@ -5,8 +5,9 @@ Imports System.Text.RegularExpressions
 ''' Reads configuration blocks back into their classes, the inverse of BuildOutSMS. A block is found
 ''' by its header ("KX1 ", "KXP 13,", "MK12 " ...), and its fields are assigned in the order the
 ''' block class declares them, which is the order the builder writes them. Fields the builder
-''' leaves empty for the handset to fill (KX1 Time/Firmware/Serialnumber, KX5 ManualAPNConState and
-''' the automatic APN fields, GIT) are read from the same positions. Values are kept as they come,
+''' leaves empty or does not write (KX1 Firmware/Serialnumber, KX5 ManualAPNConState and then
+''' AutomaticAPN, AutomaticAPNConState, APNDBDate) are read from those positions; the handset answers
+''' "#GIT" with "GIT hash,date,telitversion". Values are kept as they come,
 ''' "%" included; a field missing at the end of a shorter variant keeps the class default, and so
 ''' does an Integer field that is empty. The three forms:
 ''' SMS: the handset's reply "GXQ;KX1 f1,f2,...;KX2 ...;" (several blocks in one text),
