@@ -215,12 +215,12 @@ Public Class MainForm
         End If
 
         'insert GX
-        If Not InsertIntoGX(KX1_confid, KX3.FallDetection, KX4.Damping, KX5.GPRSAPN, voicelanguageID, KX2.MaxDelayForSOSEscalation) Then
+        If Not InsertIntoGX(KX1_confid, KX3.FallDetection, KX4.Damping, KX5.ManualAPN, voicelanguageID, KX2.MaxDelayForSOSEscalation) Then
             MessageBox.Show("InsertIntoGX(Configuration_ID1) failed!")
             Exit Sub
         End If
 
-        If Not InsertIntoGX(KX2_confid, KX3.FallDetection, KX4.Damping, KX5.GPRSAPN, voicelanguageID, KX2.MaxDelayForSOSEscalation) Then
+        If Not InsertIntoGX(KX2_confid, KX3.FallDetection, KX4.Damping, KX5.ManualAPN, voicelanguageID, KX2.MaxDelayForSOSEscalation) Then
             MessageBox.Show("InsertIntoGX(Configuration_ID2) failed!")
             Exit Sub
         End If
@@ -289,7 +289,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber1, 1, KXS.PrioSMSPhone1, KXS.TypeSMSPhone1, KXS.LangSMSPhone1, KXF.Autoanswer1, KXF.IsCentral1, KXVC.PrioRedPhoneSlot1, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber1, 1, KXS.PrioSMSPhone1, KXS.TypeSMSPhone1, KXS.LangSMSPhone1, KXF.Autoanswer1, KXF.IsCenter1, KXVC.PrioRedPhoneSlot1, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 1 failed !")
                 Exit Sub
             End If
@@ -315,7 +315,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber2, 2, KXS.PrioSMSPhone2, KXS.TypeSMSPhone2, KXS.LangSMSPhone2, KXF.Autoanswer2, KXF.IsCentral2, KXVC.PrioRedPhoneSlot2, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber2, 2, KXS.PrioSMSPhone2, KXS.TypeSMSPhone2, KXS.LangSMSPhone2, KXF.Autoanswer2, KXF.IsCenter2, KXVC.PrioRedPhoneSlot2, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 2 failed !")
                 Exit Sub
             End If
@@ -341,7 +341,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber3, 3, KXS.PrioSMSPhone3, KXS.TypeSMSPhone3, KXS.LangSMSPhone3, KXF.Autoanswer3, KXF.IsCentral3, KXVC.PrioRedPhoneSlot3, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber3, 3, KXS.PrioSMSPhone3, KXS.TypeSMSPhone3, KXS.LangSMSPhone3, KXF.Autoanswer3, KXF.IsCenter3, KXVC.PrioRedPhoneSlot3, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 3 failed !")
                 Exit Sub
             End If
@@ -367,7 +367,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber4, 4, KXS.PrioSMSPhone4, KXS.TypeSMSPhone4, KXS.LangSMSPhone4, KXF.Autoanswer4, KXF.IsCentral4, KXVC.PrioRedPhoneSlot4, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber4, 4, KXS.PrioSMSPhone4, KXS.TypeSMSPhone4, KXS.LangSMSPhone4, KXF.Autoanswer4, KXF.IsCenter4, KXVC.PrioRedPhoneSlot4, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 4 failed !")
                 Exit Sub
             End If
@@ -393,7 +393,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber5, 5, KXS.PrioSMSPhone5, KXS.TypeSMSPhone5, KXS.LangSMSPhone5, KXF.Autoanswer5, KXF.IsCentral5, KXVC.PrioRedPhoneSlot5, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber5, 5, KXS.PrioSMSPhone5, KXS.TypeSMSPhone5, KXS.LangSMSPhone5, KXF.Autoanswer5, KXF.IsCenter5, KXVC.PrioRedPhoneSlot5, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 5 failed !")
                 Exit Sub
             End If
@@ -419,7 +419,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber6, 6, KXS.PrioSMSPhone6, KXS.TypeSMSPhone6, KXS.LangSMSPhone6, KXF.Autoanswer6, KXF.IsCentral6, KXVC.PrioRedPhoneSlot6, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP1.PhoneNumber6, 6, KXS.PrioSMSPhone6, KXS.TypeSMSPhone6, KXS.LangSMSPhone6, KXF.Autoanswer6, KXF.IsCenter6, KXVC.PrioRedPhoneSlot6, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 6 failed !")
                 Exit Sub
             End If
@@ -445,7 +445,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber7, 7, KXS.PrioSMSPhone7, KXS.TypeSMSPhone7, KXS.LangSMSPhone7, KXF.Autoanswer7, KXF.IsCentral7, KXVC.PrioRedPhoneSlot7, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber7, 7, KXS.PrioSMSPhone7, KXS.TypeSMSPhone7, KXS.LangSMSPhone7, KXF.Autoanswer7, KXF.IsCenter7, KXVC.PrioRedPhoneSlot7, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 7 failed !")
                 Exit Sub
             End If
@@ -471,7 +471,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber8, 8, KXS.PrioSMSPhone8, KXS.TypeSMSPhone8, KXS.LangSMSPhone8, KXF.Autoanswer8, KXF.IsCentral8, KXVC.PrioRedPhoneSlot8, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber8, 8, KXS.PrioSMSPhone8, KXS.TypeSMSPhone8, KXS.LangSMSPhone8, KXF.Autoanswer8, KXF.IsCenter8, KXVC.PrioRedPhoneSlot8, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 8 failed !")
                 Exit Sub
             End If
@@ -497,7 +497,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber9, 9, KXS.PrioSMSPhone9, KXS.TypeSMSPhone9, KXS.LangSMSPhone9, KXF.Autoanswer9, KXF.IsCentral9, KXVC.PrioRedPhoneSlot9, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber9, 9, KXS.PrioSMSPhone9, KXS.TypeSMSPhone9, KXS.LangSMSPhone9, KXF.Autoanswer9, KXF.IsCenter9, KXVC.PrioRedPhoneSlot9, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 9 failed !")
                 Exit Sub
             End If
@@ -523,7 +523,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber10, 10, KXS.PrioSMSPhone10, KXS.TypeSMSPhone10, KXS.LangSMSPhone10, KXF.Autoanswer10, KXF.IsCentral10, KXVC.PrioRedPhoneSlot10, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber10, 10, KXS.PrioSMSPhone10, KXS.TypeSMSPhone10, KXS.LangSMSPhone10, KXF.Autoanswer10, KXF.IsCenter10, KXVC.PrioRedPhoneSlot10, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 10 failed !")
                 Exit Sub
             End If
@@ -549,7 +549,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber11, 11, KXS.PrioSMSPhone11, KXS.TypeSMSPhone11, KXS.LangSMSPhone11, KXF.Autoanswer11, KXF.IsCentral11, KXVC.PrioRedPhoneSlot11, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber11, 11, KXS.PrioSMSPhone11, KXS.TypeSMSPhone11, KXS.LangSMSPhone11, KXF.Autoanswer11, KXF.IsCenter11, KXVC.PrioRedPhoneSlot11, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 11 failed !")
                 Exit Sub
             End If
@@ -575,7 +575,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber12, 12, KXS.PrioSMSPhone12, KXS.TypeSMSPhone12, KXS.LangSMSPhone12, KXF.Autoanswer12, KXF.IsCentral12, KXVC.PrioRedPhoneSlot12, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP7.PhoneNumber12, 12, KXS.PrioSMSPhone12, KXS.TypeSMSPhone12, KXS.LangSMSPhone12, KXF.Autoanswer12, KXF.IsCenter12, KXVC.PrioRedPhoneSlot12, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 12 failed !")
                 Exit Sub
             End If
@@ -601,7 +601,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber13, 13, KXS.PrioSMSPhone13, KXS.TypeSMSPhone13, KXS.LangSMSPhone13, KXF.Autoanswer13, KXF.IsCentral13, KXVC.PrioRedPhoneSlot13, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber13, 13, KXS.PrioSMSPhone13, KXS.TypeSMSPhone13, KXS.LangSMSPhone13, KXF.Autoanswer13, KXF.IsCenter13, KXVC.PrioRedPhoneSlot13, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 13 failed !")
                 Exit Sub
             End If
@@ -627,7 +627,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber14, 14, KXS.PrioSMSPhone14, KXS.TypeSMSPhone14, KXS.LangSMSPhone14, KXF.Autoanswer14, KXF.IsCentral14, KXVC.PrioRedPhoneSlot14, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber14, 14, KXS.PrioSMSPhone14, KXS.TypeSMSPhone14, KXS.LangSMSPhone14, KXF.Autoanswer14, KXF.IsCenter14, KXVC.PrioRedPhoneSlot14, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 14 failed !")
                 Exit Sub
             End If
@@ -653,7 +653,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber15, 15, KXS.PrioSMSPhone15, KXS.TypeSMSPhone15, KXS.LangSMSPhone15, KXF.Autoanswer15, KXF.IsCentral15, KXVC.PrioRedPhoneSlot15, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber15, 15, KXS.PrioSMSPhone15, KXS.TypeSMSPhone15, KXS.LangSMSPhone15, KXF.Autoanswer15, KXF.IsCenter15, KXVC.PrioRedPhoneSlot15, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 15 failed !")
                 Exit Sub
             End If
@@ -679,7 +679,7 @@ Public Class MainForm
             Else
                 slotLifeCheck = "0"
             End If
-            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber16, 16, KXS.PrioSMSPhone16, KXS.TypeSMSPhone16, KXS.LangSMSPhone16, KXF.Autoanswer16, KXF.IsCentral16, KXVC.PrioRedPhoneSlot16, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
+            If Not InsertNewPhoneBookRecord(KX1_confid, KX2_confid, KXP13.PhoneNumber16, 16, KXS.PrioSMSPhone16, KXS.TypeSMSPhone16, KXS.LangSMSPhone16, KXF.Autoanswer16, KXF.IsCenter16, KXVC.PrioRedPhoneSlot16, slotSOS, slotGreen, slotBlack, slotLifeCheck) Then
                 MessageBox.Show("InsertNewPhoneBookRecord 16 failed !")
                 Exit Sub
             End If
@@ -930,7 +930,11 @@ Public Class MainForm
     ''' </summary>
     Private Sub ScanForSQLInstances()
         Dim table As DataTable = New DataTable()
-        table = SqlDataSourceEnumerator.Instance.GetDataSources()
+        Try
+            table = SqlDataSourceEnumerator.Instance.GetDataSources()
+        Catch ex As NotImplementedException
+            ' Mono has no enumerator: the empty table leaves only .\SQLEXPRESS in the list.
+        End Try
         RaiseEvent SQLInstanceScanReady(table)
     End Sub
 
