@@ -68,13 +68,13 @@ Public Class HandsetImportTests
     End Function
 
     ''' <summary>Starts HandsetImport with its settings pointing at the stand-in.</summary>
-    Private Shared Function StartHandsetImport(server As TdsServer) As Process
+    Private Shared Function StartHandsetImport(server As TdsServer, Optional database As String = "DCC") As Process
         Dim home = NewHome()
         Dim values = SettingsFile(home, "HandsetImport", "Settings")
         Directory.CreateDirectory(Path.GetDirectoryName(values))
         File.WriteAllText(values, String.Format("<values><value name=""Serveraddress"" type=""string"">127.0.0.1,{0}</value>" &
-                                                "<value name=""Database"" type=""string"">DCC</value><value name=""Username"" type=""string"">sa</value>" &
-                                                "<value name=""SAPasswd"" type=""string"">secret</value></values>", server.Port))
+                                                "<value name=""Database"" type=""string"">{1}</value><value name=""Username"" type=""string"">sa</value>" &
+                                                "<value name=""SAPasswd"" type=""string"">secret</value></values>", server.Port, database))
         Return Start("HandsetImport.exe", home)
     End Function
 
@@ -82,7 +82,7 @@ Public Class HandsetImportTests
     Private Shared Sub Click(window As String, x As Integer, y As Integer)
         Dim size = Xdotool("getwindowgeometry --shell " & window).Split(ControlChars.Lf).Where(Function(l) l.StartsWith("WIDTH=") OrElse l.StartsWith("HEIGHT=")).Select(Function(l) CInt(l.Split("="c)(1))).ToArray()
         Xdotool(String.Format("mousemove --window {0} {1} {2} click 1", window, x * size(0) \ 742, y * size(1) \ 249))
-        Threading.Thread.Sleep(700)
+        Threading.Thread.Sleep(1500)
     End Sub
 
     <Fact>
@@ -114,7 +114,7 @@ Public Class HandsetImportTests
                 Assert.Equal({"1|+4989111|1|0|A||1|1|1", "2|+4989222|0|1|1|12|0|0|2", "16|+4989616|0|0|0||0|0|3"},
                              slots.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
             Finally
-                program.Kill()
+                If Not program.HasExited Then program.Kill()
             End Try
         End Using
     End Sub
@@ -143,9 +143,32 @@ Public Class HandsetImportTests
                     Assert.Equal(1, server.Count("PhoneBookSlots"))
                     Assert.Equal(1, server.Count("PhoneList"))
                 Finally
-                    program.Kill()
+                    If Not program.HasExited Then program.Kill()
                 End Try
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheListsOfferTheServersDatabaseAndTheLocalInstanceAndKeepTheChoice()
+        Using server As New TdsServer, program = StartHandsetImport(server, "")
+            Try
+                Dim window = WaitForWindow("Handset XML Import")
+                Threading.Thread.Sleep(1000)
+                Dim values = SettingsFile(program.StartInfo.EnvironmentVariables("HOME"), "HandsetImport", "Settings")
+                Dim setting = Function(name As String) XDocument.Load(values).Root.Elements("value").Single(Function(v) v.@name = name).Value
+                ' Each opening starts a scan whose entries show only at the next opening (Mono), so the
+                ' first entry is chosen with the keyboard.
+                Click(window, 245, 37)          ' Select DB: sp_databases
+                Xdotool("key Down Return")
+                server.WaitFor(Function() setting("Database") = "DCC", "DCC was not offered")
+                Click(window, 699, 37)          ' Address of SQL-Server: the scan
+                Xdotool("key Down Return")
+                server.WaitFor(Function() setting("Serveraddress") = ".\SQLEXPRESS", ".\SQLEXPRESS was not offered")
+                Assert.False(program.HasExited)
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
         End Using
     End Sub
 
