@@ -105,6 +105,9 @@ for _i in range(16):
 
 # Blocks written as groups of three fields, groups ended by ";" (BuildKX9/KXF/KXSOutSMS).
 GROUPED = {"KX9", "KXF", "KXS"}
+# Fields per ";"-group where the group's last field may hold commas: a KX7 time zone
+# ("CET-1CEST,M3.5.0/2,M10.5.0/3"), a KX9 GPS location set ("lat,long,range").
+GROUP_SIZE = {"KX7": 1, "KX9": 3}
 
 # A command: "&", "#" or "%", then the block name ("KXP 1," carries its first slot number).
 _COMMAND = re.compile(r";([&#%])(KXP \d+,|(?:KX[0-9A-Z]+|MK\d+|GIT|GP1)(?=[ ;]|$))")
@@ -200,7 +203,10 @@ class Handset:
     # ---- commands ----------------------------------------------------------------------------
 
     def _write(self, block, body):
-        fields = body.split(";") if block == "KX7" else re.split("[,;]", body)
+        fields = []
+        for group in body.split(";"):
+            size = GROUP_SIZE.get(block, 0)
+            fields += group.split(",") if size == 0 else group.split(",", size - 1)
         values = list(self.state["blocks"].get(block) or self.factory(block))
         for i, (field, value) in enumerate(zip(BLOCKS[block], fields)):
             if value != "" and "own" not in field[2:]:
