@@ -97,8 +97,24 @@ Public Class MyCserial
             RaiseEvent ErrorOccured(ex.Message)
             Return False
         End Try
+        Dim generation As Integer = Threading.Interlocked.Increment(PollGeneration)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Call New Threading.Thread(Sub() PollPort(generation)) With {.IsBackground = True}.Start()
         Return True
     End Function
+
+    ''' <summary>
+    ''' Mono never raises DataReceived: while this port stays open (and not re-opened), whatever
+    ''' it holds is fed to the same handler.
+    ''' </summary>
+    Private PollGeneration As Integer
+    Private Sub PollPort(ByVal generation As Integer)
+        Try
+            While generation = PollGeneration AndAlso Port.IsOpen
+                If Port.BytesToRead > 0 Then DatareceivedFromSerialPortHandler(Port, Nothing) Else Threading.Thread.Sleep(20)
+            End While
+        Catch ex As Exception
+        End Try
+    End Sub
 
     Public Function Closeport() As Boolean
         'In this procedure the serial port will be closed
@@ -554,7 +570,12 @@ Public Class MyCserial
                     IdleTimer10s.Start()
                 End If
             Case SendSMSState.SMS_SENT_OK
-                If line = "OK" & vbCrLf Then
+                If line = "OK" & vbCrLf AndAlso MySMSToSend.NextPart IsNot Nothing Then
+                    ' The next part of a concatenated message goes out with its own AT+CMGS.
+                    MySMSToSend = MySMSToSend.NextPart
+                    MySendSMSState = SendSMSState.WAIT_FOR_CMGS_REPLY
+                    CommandHandler("AT+CMGS=" & MySMSToSend.PDUStringLengthforAT, MessageType.Command)
+                ElseIf line = "OK" & vbCrLf Then
                     RaiseEvent SMSSentOK()
                     RaiseEvent SMSSendFree()
                     TimeOutTimer10s.Stop()
@@ -628,23 +649,22 @@ Public Class MyCserial
     ''' </summary>
     Public Function EncodePDUSMS(ByVal SMSC As String, ByVal Destination As String, ByVal SMSText As String) As SMSStructure
         Dim newSMSParts() As String
-        Dim PDUString As String = ""
-        Dim PDUStringLengthforAT As Integer = 0
         Dim SMS As New SMSStructure
+        Dim Part As SMSStructure = SMS
 
         newSMSParts = GetPDU(SMSC, Destination, Modem.SMS.Encoder.SMS.ENUM_TP_DCS.DefaultAlphabet, Modem.SMS.Encoder.SMS.ENUM_TP_VALID_PERIOD.Maximum, 0, False, SMSText)
 
         For i = 0 To newSMSParts.Length - 1
             ' Example: a 100-character part whose first byte is "07" (SMSC field of 7 octets)
             ' gives (100 - 7*2 - 2) / 2 = 42 octets.
-            PDUString &= newSMSParts(i)
+            ' Each part is one SMSStructure with its own AT+CMGS length; NextPart links them.
+            If i > 0 Then Part.NextPart = New SMSStructure : Part = Part.NextPart
+            Part.PDUString = newSMSParts(i)
             'AT-String-Length = Length of PDU - Value of ServiceCenterNumber Length (in PDU the SCAddress length is the first information) - Length of the SCAddress (from PDU) in bytes, where one HexCode = 2 bytes if it's not odd), as dived by 2 because our Length of the message is saved in bytes and the counter of chars in PDU is counted as hex=1 char
             'Last Step: Dived PDULength by 2, set it as integer
-            PDUStringLengthforAT = (newSMSParts(i).Length - Val("&H" & Mid(newSMSParts(i), 1, 2)) * 2 - 2) / 2
+            Part.PDUStringLengthforAT = (newSMSParts(i).Length - Val("&H" & Mid(newSMSParts(i), 1, 2)) * 2 - 2) / 2
         Next
 
-        SMS.PDUString = PDUString
-        SMS.PDUStringLengthforAT = PDUStringLengthforAT
         Return SMS
     End Function
 
