@@ -332,7 +332,7 @@ class Modem:
         if body.startswith("+CPIN="):
             if self.pin_ok:
                 return "\r\n+CME ERROR: 3\r\n"
-            if cmd[6:].strip().strip('"') == self.args.pin:
+            if cmd[8:].strip().strip('"') == self.args.pin:
                 self.pin_ok = True
                 return ok
             return "\r\n+CME ERROR: 16\r\n"
