@@ -213,6 +213,8 @@ class Modem:
             from handset import Handset
             self.handset = Handset(args.handset)
             threading.Thread(target=self.handset_worker, daemon=True).start()
+        if args.inbox:
+            os.makedirs(args.inbox, exist_ok=True)
         self.master, self.slave = os.openpty()
         tty.setraw(self.slave)   # no echo and no CR/LF translation by the tty itself
         if os.path.lexists(args.link):
