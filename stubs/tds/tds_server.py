@@ -157,7 +157,10 @@ class Session(socketserver.BaseRequestHandler):
             if header is None:
                 return None, None
             kind, status, length = struct.unpack(">BBH", header[:4])
-            data += self.recv_exact(length - 8)
+            body = self.recv_exact(length - 8)
+            if body is None:
+                return None, None
+            data += body
             if status & 0x01:
                 return kind, data
 
