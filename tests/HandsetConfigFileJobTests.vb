@@ -1,0 +1,214 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Handset_Config
+
+''' <summary>
+''' HandsetConfig's jobs on files, the PDF sheet, the rule check and the update check, run in-process
+''' on the form's default instance (the one FileOperations and BGCheck reach) through its menu items.
+''' A timer on the form's thread types the path into each file dialog and answers each message box,
+''' keeping "caption|text" of the boxes in Boxes.
+''' </summary>
+Public Class HandsetConfigFileJobTests
+
+    Private TheForm As MainForm
+    Private ReadOnly Boxes As New List(Of String)
+    Private ReadOnly Paths As New Queue(Of String)
+    Private Accept As Boolean = True
+    Private ReadOnly Folder As String = NewHome()
+    Private Shared ReadOnly Texts As New Resources.ResourceManager("Handset_Config.Resources", GetType(MainForm).Assembly)
+
+    <Fact>
+    Public Sub SavedConfigurationLoadsBackFromTheMenuAndByDropping()
+        OnForm(Sub()
+                   UseMenu("ResetAllToDefaultToolStripMenuItem")
+                   Ctl("txtDeviceName").Text = "Van 7"
+                   Ctl("TxtConfigDestinationNumber").Text = "+491701234567"
+                   Ctl("TxtDeviceSerialNumber").Text = "GX4711000123"
+                   Ctl("TXTPhonebookVoiceSlot1").Text = "+4930123456"
+                   Ctl("UpDownPosDownAlarm").Value = 40
+                   Ctl("ChkCenter1").Checked = True
+                   Ctl("CbxSMSType1").SelectedIndex = 3
+                   Ctl("txtNotes").Text = "kept"
+                   Dim file = Path.Combine(Folder, "saved.xml")
+                   UseMenu("SaveConfigToolStripMenuItem", file)
+                   Dim saved = Snapshot()
+                   Assert.Contains("_+491701234567_GX4711000123_Van 7.xml", SuggestedName)
+
+                   UseMenu("ResetAllToDefaultToolStripMenuItem")
+                   Assert.NotEqual("Van 7", Ctl("txtDeviceName").Text)
+                   UseMenu("LoadConfigToolStripMenuItem", file)
+                   Assert.Equal(Of String)(saved, Snapshot())
+
+                   UseMenu("ResetAllToDefaultToolStripMenuItem")
+                   Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
+                   GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(TheForm, {drop})
+                   Assert.Equal(Of String)(saved, Snapshot())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PdfSheetHoldsTheConfiguredValues()
+        ' Text as WinAnsi strings, so the sheet's page content can be searched for the values.
+        PdfSharp.Fonts.GlobalFontSettings.DefaultFontEncoding = PdfSharp.Pdf.PdfFontEncoding.WinAnsi
+        OnForm(Sub()
+                   Ctl("txtDeviceName").Text = "Van 7"
+                   Ctl("TxtConfigDestinationNumber").Text = "+491701234567"
+                   Ctl("TxtDeviceSerialNumber").Text = "GX4711000123"
+                   Ctl("ChkUseAdvPhonebook").Checked = True
+                   Dim file = Path.Combine(Folder, "sheet.pdf")
+                   UseMenu("SavePDFToolStripMenuItem", file)
+
+                   Dim text = ""
+                   For Each page As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
+                       text &= System.Text.Encoding.GetEncoding("iso-8859-1").GetString(page.Contents.CreateSingleContent().Stream.UnfilteredValue)
+                   Next
+                   Assert.Contains("(Device's own phone number : +491701234567)", text)
+                   Assert.Contains("(Device's own name : Van 7)", text)
+                   Assert.Contains("(Serial number : GX4711000123)", text)
+                   Assert.Contains("|" & Texts.GetString("strWriteSuccessful"), Boxes)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RuleCheckFlagsABreakingConfigurationAndPassesAKeepingOne()
+        OnForm(Sub()
+                   UseMenu("ResetAllToDefaultToolStripMenuItem")
+                   Ctl("ChkBGRules").Checked = True
+                   Assert.False(Ctl("BtnSendConfig").Enabled)
+
+                   ' A configuration that keeps every rule.
+                   Ctl("TxtConfigDestinationNumber").Text = "+491701234567"
+                   Ctl("UpDownPosDownAlarm").Value = 30
+                   Ctl("ChkSwitchOnWithRedButton").Checked = True
+                   Ctl("CbxSensorTest").SelectedIndex = 1
+                   Ctl("chkBeaconBatLowWarning").Checked = True
+                   Ctl("NumUpDownIntervalSensortest").Value = 12
+                   Ctl("cbxResetAlarm").SelectedIndex = 3
+                   Ctl("UpDownNumberOfRetries").Value = 99
+                   Ctl("UpDownRetryDelay").Value = 60
+                   Ctl("cbxLifeCheckMode").SelectedIndex = 1
+                   Ctl("UpDownLifeCheckInterval").Value = 30
+                   Ctl("chkSwitchOnSMS").Checked = True
+                   Ctl("chkSwitchOffSMS").Checked = True
+                   Ctl("TXTPhonebookVoiceSlot1").Text = "+4930123456"
+                   Ctl("UpDownPrioVoice1").Value = 1
+                   Ctl("ChkCenter1").Checked = True
+                   Ctl("ChkAutoanswer1").Checked = True
+                   Ctl("UpDownPrioSMS1").Value = 1
+                   Ctl("CbxSMSType1").SelectedIndex = 3
+                   Assert.Equal(Texts.GetString("strBGnoViolationFound"), Ctl("TxtBGViolationHints").Text)
+                   Assert.True(Ctl("BtnSendConfig").Enabled)
+
+                   ' One broken rule: fewer alarm retries.
+                   Ctl("UpDownNumberOfRetries").Value = 5
+                   Assert.Equal(Texts.GetString("strBGNumberOfRetries"), Ctl("TxtBGViolationHints").Text.Trim())
+                   Assert.Equal(Drawing.Color.Red, Ctl("UpDownNumberOfRetries").BackColor)
+                   Assert.False(Ctl("BtnSendConfig").Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckTellsANewerVersionFromAnEqualOneAndReportsAnUnreachableServer()
+        Dim port = FreePort()
+        Dim info As New ProcessStartInfo("python3", $"-m http.server {port} --bind 127.0.0.1 --directory ""{Folder}""")
+        info.UseShellExecute = False
+        Using server = Process.Start(info)
+            OnForm(Sub()
+                       ' The program's own address is a constant; the check is asked for the same file here.
+                       Dim update = GetType(MainForm).GetProperty("AutoUpdate", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TheForm)
+                       Dim check = Function(version As String)
+                                       File.WriteAllText(Path.Combine(Folder, "ShaloshConfigVersionInfo.txt"), $"Version={version};Text1=a;Text2=b;Text3=c;Text4=d;Text5=e" & vbLf)
+                                       Boxes.Clear()
+                                       update.DoCheckForUpdate($"http://127.0.0.1:{port}/ShaloshConfigVersionInfo.txt")
+                                       Dim until = Date.Now.AddSeconds(20)
+                                       Do While Boxes.Count = 0 AndAlso Date.Now < until
+                                           Application.DoEvents()
+                                           Thread.Sleep(50)
+                                       Loop
+                                       Return Boxes.Single().Split("|"c)(0)
+                                   End Function
+                       Accept = False
+                       Dim waitForServer = Date.Now.AddSeconds(10)
+                       Do While check(MainForm.AutoUpdateVersion.ToString()) = "Error!" AndAlso Date.Now < waitForServer
+                       Loop
+                       Assert.Equal(Texts.GetString("strNoUpdateAvailable"), check(MainForm.AutoUpdateVersion.ToString()))
+                       Assert.Equal(Texts.GetString("strDoYouWantToUpdate"), check((MainForm.AutoUpdateVersion + 1).ToString()))
+                       server.Kill()
+                       server.WaitForExit()
+                       Assert.Equal("Error!", check(MainForm.AutoUpdateVersion.ToString()))
+                   End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>Runs a job on the form's default instance, on this thread, with the dialogs answered.</summary>
+    Private Sub OnForm(job As Action)
+        Dim context = SynchronizationContext.Current
+        Dim forms = GetType(MainForm).Assembly.GetType("Handset_Config.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        TheForm = forms.MainForm
+        Using answerer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler answerer.Tick, AddressOf Answer
+            Try
+                TheForm.Show()
+                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                answerer.Start()
+                Application.DoEvents()
+                job()
+            Finally
+                answerer.Stop()
+                TheForm.Close()
+                SynchronizationContext.SetSynchronizationContext(context)
+            End Try
+        End Using
+    End Sub
+
+    Private SuggestedName As String = ""
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each open In Application.OpenForms.Cast(Of Form)().ToList()
+            If open.GetType().Name = "DialogForm" AndAlso open.Visible Then ' Mono's file dialog; its file name box is the editable combo
+                Dim name = All(open).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                SuggestedName = name.Text
+                name.Text = Paths.Dequeue()
+                CType(open.AcceptButton, Button).PerformClick()
+            ElseIf open.GetType().Name = "MessageBoxForm" AndAlso open.Visible Then
+                Boxes.Add(open.Text & "|" & open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open))
+                If Accept Then CType(open.AcceptButton, Button).PerformClick() Else open.Close()
+            End If
+        Next
+    End Sub
+
+    Private Sub UseMenu(item As String, ParamArray files As String())
+        For Each f In files
+            Paths.Enqueue(f)
+        Next
+        Ctl(item).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Function Ctl(name As String) As Object
+        Return GetType(MainForm).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(TheForm)
+    End Function
+
+    ''' <summary>Every input of the form as "name=value", in the form's order, but the acknowledged-block ticks.</summary>
+    Private Function Snapshot() As List(Of String)
+        Return All(TheForm).Where(Function(c) Not c.Name.StartsWith("ChkProgress")).Select(Function(c) If(TypeOf c Is TextBoxBase, c.Name & "=" & c.Text,
+                                             If(TypeOf c Is NumericUpDown, c.Name & "=" & CType(c, NumericUpDown).Value,
+                                             If(TypeOf c Is CheckBox, c.Name & "=" & CType(c, CheckBox).Checked,
+                                             If(TypeOf c Is ComboBox, c.Name & "=" & CType(c, ComboBox).SelectedIndex & CType(c, ComboBox).Text, Nothing))))).
+            Where(Function(v) v IsNot Nothing).ToList()
+    End Function
+
+    Private Shared Function All(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
+    End Function
+
+    Private Shared Function FreePort() As Integer
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        Return port
+    End Function
+
+End Class
