@@ -109,6 +109,34 @@ Public Class HandsetConfigFileJobTests
     End Sub
 
     <Fact>
+    Public Sub AlarmRoutingShowsAndChangesEachDestinationsReasonsAndMinimalMaximalSetThem()
+        OnForm(Sub()
+                   UseMenu("ResetAllToDefaultToolStripMenuItem")
+                   Ctl("TabControl1").SelectedTab = Ctl("TabAlarmRouting")
+                   Dim first = TheForm.KXC1Out.AlarmReason1
+                   Dim second = CLng(TheForm.KXC1Out.AlarmReason2)
+                   Ctl("ListBox1").SelectedIndex = 1
+                   Dim green = Ctl("ChkRouteGreenButton").Checked
+                   Ctl("ChkRouteGreenButton").Checked = Not green
+                   Assert.Equal(second Xor 64, CLng(TheForm.KXC1Out.AlarmReason2))
+                   Assert.Equal(first, TheForm.KXC1Out.AlarmReason1)
+                   Ctl("ListBox1").SelectedIndex = 0
+                   Assert.Equal(green, Ctl("ChkRouteGreenButton").Checked)
+                   Ctl("ListBox1").SelectedIndex = 1
+                   Assert.Equal(Not green, Ctl("ChkRouteGreenButton").Checked)
+
+                   Ctl("BtnAlarmRoutingMinimal").PerformClick()
+                   Dim c1 = TheForm.KXC1Out, c2 = TheForm.KXC2Out
+                   Assert.All({c1.AlarmReason1, c1.AlarmReason2, c1.AlarmReason3, c1.AlarmReason4, c1.AlarmReason5, c1.AlarmReason6, c1.AlarmReason7,
+                               c1.AlarmReason8, c1.AlarmReason9, c1.AlarmReason10, c2.AlarmReason11, c2.AlarmReason12, c2.AlarmReason13, c2.AlarmReason14,
+                               c2.AlarmReason15, c2.AlarmReason16, c2.AlarmReasonHTTP, c2.AlarmReasonTCP, c2.AlarmReasonISM}, Sub(r) Assert.Equal("11009794", r))
+                   Ctl("BtnAlarmRoutingMaximal").PerformClick()
+                   Assert.Equal("535297998", c1.AlarmReason1)
+                   Assert.Equal("11009794", c1.AlarmReason2)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UpdateCheckTellsANewerVersionFromAnEqualOneAndReportsAnUnreachableServer()
         Dim port = FreePort()
         Dim info As New ProcessStartInfo("python3", $"-m http.server {port} --bind 127.0.0.1 --directory ""{Folder}""")
