@@ -4,10 +4,10 @@ Imports System.Windows.Forms
 Imports Handset_Config
 
 ''' <summary>
-''' HandsetConfig's jobs on files, the PDF sheet, the rule check and the update check, run in-process
-''' on the form's default instance (the one FileOperations and BGCheck reach) through its menu items.
-''' A timer on the form's thread types the path into each file dialog and answers each message box,
-''' keeping "caption|text" of the boxes in Boxes.
+''' HandsetConfig's jobs on files, the PDF sheet, the rule check, the alarm routing and the update check,
+''' run in-process on the form's default instance (the one FileOperations and BGCheck reach) through its
+''' menu items and controls. A timer on the form's thread puts the path into each file dialog and answers
+''' each message box, keeping "caption|text" of the boxes in Boxes.
 ''' </summary>
 Public Class HandsetConfigFileJobTests
 
@@ -33,7 +33,7 @@ Public Class HandsetConfigFileJobTests
                    Dim file = Path.Combine(Folder, "saved.xml")
                    UseMenu("SaveConfigToolStripMenuItem", file)
                    Dim saved = Snapshot()
-                   Assert.Contains("_+491701234567_GX4711000123_Van 7.xml", SuggestedName)
+                   Assert.Matches("^\d{8}_\d{6}_\+491701234567_GX4711000123_Van 7\.xml$", SuggestedName)
 
                    UseMenu("ResetAllToDefaultToolStripMenuItem")
                    Assert.NotEqual("Van 7", Ctl("txtDeviceName").Text)
@@ -99,6 +99,7 @@ Public Class HandsetConfigFileJobTests
                    Ctl("CbxSMSType1").SelectedIndex = 3
                    Assert.Equal(Texts.GetString("strBGnoViolationFound"), Ctl("TxtBGViolationHints").Text)
                    Assert.True(Ctl("BtnSendConfig").Enabled)
+                   Assert.NotEqual(Drawing.Color.Red, Ctl("UpDownNumberOfRetries").BackColor)
 
                    ' One broken rule: fewer alarm retries.
                    Ctl("UpDownNumberOfRetries").Value = 5
@@ -141,7 +142,8 @@ Public Class HandsetConfigFileJobTests
         Dim port = FreePort()
         Dim info As New ProcessStartInfo("python3", $"-m http.server {port} --bind 127.0.0.1 --directory ""{Folder}""")
         info.UseShellExecute = False
-        Using server = Process.Start(info)
+        Dim server = Process.Start(info)
+        Try
             OnForm(Sub()
                        ' The program's own address is a constant; the check is asked for the same file here.
                        Dim update = GetType(MainForm).GetProperty("AutoUpdate", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(TheForm)
@@ -166,7 +168,9 @@ Public Class HandsetConfigFileJobTests
                        server.WaitForExit()
                        Assert.Equal("Error!", check(MainForm.AutoUpdateVersion.ToString()))
                    End Sub)
-        End Using
+        Finally
+            If Not server.HasExited Then server.Kill()
+        End Try
     End Sub
 
     ''' <summary>Runs a job on the form's default instance, on this thread, with the dialogs answered.</summary>
