@@ -440,6 +440,7 @@ Partial Public Class MainForm
     Private Function DetectServiceStick() As String
         Dim searcher As New ManagementObjectSearcher("SELECT * From Win32_PnPEntity")
         Dim start As String = "USB\VID_10C4&PID_FEA0"
+        Try
         For Each mobject As ManagementBaseObject In searcher.Get()
             If mobject("DeviceID").ToString.Contains(start) Then
                 If mobject("Caption").ToString.Contains("(COM") Then
@@ -453,6 +454,8 @@ Partial Public Class MainForm
             End If
 
         Next mobject
+        Catch ex As NotImplementedException ' the WMI query cannot run here (Mono): no stick found
+        End Try
         Return ("")
     End Function
 
