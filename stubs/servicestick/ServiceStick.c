@@ -28,6 +28,8 @@ static void pass_on(int sig)
 
 int main(int argc, char **argv)
 {
+    /* Mono names a native process after its kernel name, cut to 15 characters ("ServiceStick.ex") */
+    prctl(PR_SET_NAME, "ServiceStick");
     char self[4096];
     ssize_t n = readlink("/proc/self/exe", self, sizeof self - 1);
     if (n <= 0) {
