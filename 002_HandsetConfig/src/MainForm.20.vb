@@ -462,7 +462,7 @@ Partial Public Class MainForm
     Private Sub SearchDriverEXEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchDriverEXEToolStripMenuItem.Click
         FolderBrowserDialog2.SelectedPath = ServiceStickDriverPath
         If FolderBrowserDialog2.ShowDialog() = DialogResult.OK Then
-            ServiceStickDriverPath = String.Format("{0}{1}", FolderBrowserDialog2.SelectedPath, IO.Path.DirectorySeparatorChar)
+            ServiceStickDriverPath = String.Format("{0}{1}", FolderBrowserDialog2.SelectedPath, System.IO.Path.DirectorySeparatorChar)
             ServiceStickDriverExeName = "ServiceStick.exe"
             SaveSetting(myAppname, "Settings", "ServiceStickDriverPath", ServiceStickDriverPath)
             SaveSetting(myAppname, "Settings", "ServiceStickDriverExeName", ServiceStickDriverExeName)
