@@ -1,0 +1,101 @@
+Imports Handset_Config
+
+''' <summary>
+''' HandsetConfig's ISM jobs as its window runs them: the program's own MainForm (its default instance, in this
+''' process, on a UI thread of its own) against the Service Stick driver stand-in.
+''' </summary>
+Public Class HandsetConfigISMTests
+
+    Private Const Any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+    Private Const App = "IxsavelHandsetConfig"
+
+    ''' <summary>A Friend or Private member of the program (field, property or method).</summary>
+    Private Shared Function Member(target As Object, name As String, ParamArray args As Object()) As Object
+        Dim t = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType())
+        Dim instance = If(TypeOf target Is Type, Nothing, target)
+        If t.GetProperty(name, Any) IsNot Nothing Then Return t.GetProperty(name, Any).GetValue(instance)
+        If t.GetField(name, Any) IsNot Nothing Then Return t.GetField(name, Any).GetValue(instance)
+        Return t.GetMethod(name, Any).Invoke(instance, args)
+    End Function
+
+    ''' <summary>Waits for the message a job ends with (MainForm.ShowInfo, on a thread of its own), closes it, returns it.</summary>
+    Private Shared Function JobEndMessage() As String
+        Dim until = Date.Now.AddSeconds(60)
+        Do
+            For Each message In {"The job was successful.", "The job failed. Is the password right?", "The job was not successful.", "The job was aborted."}
+                Dim id = Xdotool("search --onlyvisible --name """ & message & """")
+                If id <> "" Then
+                    Xdotool("key --window " & id.Split(ControlChars.Lf)(0) & " Return")
+                    Return message
+                End If
+            Next
+            Threading.Thread.Sleep(300)
+        Loop While Date.Now < until
+        Return "no message"
+    End Function
+
+    <Fact>
+    Public Sub WritingAConfigurationOverISMAndReadingItBackFillsTheFormFromTheHandset()
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim script = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(script, "stubs", "servicestick", "ServiceStick.py"))
+            script = Path.GetDirectoryName(script.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        script = Path.Combine(script, "stubs", "servicestick", "ServiceStick.py")
+        Dim stick = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" --port {1} --handset 30010001:1556193397:-61:3 --step 0.01", script, port)) With {.UseShellExecute = False})
+        ' In this process HOME is fixed: the form's settings go to the runner's registry, and are put back after.
+        Dim settingsBefore = GetAllSettings(App, "Settings")
+        Dim form As Windows.Forms.Form = Nothing
+        Dim ui As New Threading.Thread(Sub()
+                                           form = Member(Member(GetType(MainForm).Assembly.GetType("Handset_Config.My.MyProject"), "Forms"), "MainForm")
+                                           Windows.Forms.Application.Run(form)
+                                       End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        Try
+            ui.Start()
+            WaitForWindow(App)
+            ' Job 1: ISM mode, the stick's address, the General tab's list of handsets in range (what its DropDown does), pick one.
+            form.Invoke(Sub()
+                            Member(form, "RadBtnUseISM").Checked = True
+                            Member(form, "TxtISMStickIP").Text = "127.0.0.1:" & port
+                            Member(form, "ISMConfig").ReadHandsetList(Member(form, "Handsetupdateurl"))
+                        End Sub)
+            Dim until = Date.Now.AddSeconds(20)
+            Do While form.Invoke(Function() Member(form, "CbxSearchForHandsetViaISM").Items.Count) = 0 AndAlso Date.Now < until
+                Threading.Thread.Sleep(200)
+            Loop
+            form.Invoke(Sub() Member(form, "CbxSearchForHandsetViaISM").SelectedIndex = 0)
+            Assert.Equal({"30010001", "-61", "3"}, form.Invoke(Function() {Member(form, "TxtDeviceSerialNumber").Text, Member(form, "LblSelectedDeviceRSSI").Text, Member(form, "LblSelectedDeviceHWRev").Text}))
+
+            ' Job 2: write (what the Send button does in ISM mode after its question), then read back into the form.
+            form.Invoke(Sub()
+                            Member(form, "TxtDeviceAccessPW").Text = "ABCDE"
+                            Member(form, "txtDeviceName").Text = "Erika Muster"
+                            Member(form, "DisableButtons")
+                            Member(form, "SetAllSMSToUnAckOrUnack", False)
+                            Member(form, "SendConfigViaISM")
+                        End Sub)
+            Assert.Equal("The job was successful.", JobEndMessage())
+            form.Invoke(Sub()
+                            Member(form, "txtDeviceName").Text = "changed here"
+                            Member(form, "SetAllSMSToUnAckOrUnack", False)
+                            Member(form, "DisableButtons")
+                            Member(form, "ReadConfigViaISM")
+                        End Sub)
+            Assert.Equal("The job was successful.", JobEndMessage())
+            Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %"},
+                         form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text}))
+        Finally
+            If form IsNot Nothing AndAlso form.IsHandleCreated Then form.Invoke(Sub() form.Close())
+            stick.Kill()
+            DeleteSetting(App)
+            For i = 0 To If(settingsBefore Is Nothing, -1, settingsBefore.GetUpperBound(0))
+                SaveSetting(App, "Settings", settingsBefore(i, 0), settingsBefore(i, 1))
+            Next
+        End Try
+    End Sub
+
+End Class
