@@ -441,6 +441,7 @@ Partial Public Class MainForm
     Private Function DetectServiceStick() As String
         Dim searcher As New ManagementObjectSearcher("SELECT * From Win32_PnPEntity")
         Dim start As String = "USB\VID_10C4&PID_FEA0"
+        Try
         For Each mobject As ManagementBaseObject In searcher.Get()
             If mobject("DeviceID").ToString.Contains(start) Then
                 If mobject("Caption").ToString.Contains("(COM") Then
@@ -454,13 +455,15 @@ Partial Public Class MainForm
             End If
 
         Next mobject
+        Catch ex As NotImplementedException ' the WMI query cannot run here (Mono): no stick found
+        End Try
         Return ("")
     End Function
 
     Private Sub SearchDriverEXEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SearchDriverEXEToolStripMenuItem.Click
         FolderBrowserDialog2.SelectedPath = ServiceStickDriverPath
         If FolderBrowserDialog2.ShowDialog() = DialogResult.OK Then
-            ServiceStickDriverPath = String.Format("{0}\", FolderBrowserDialog2.SelectedPath)
+            ServiceStickDriverPath = String.Format("{0}{1}", FolderBrowserDialog2.SelectedPath, System.IO.Path.DirectorySeparatorChar)
             ServiceStickDriverExeName = "ServiceStick.exe"
             SaveSetting(myAppname, "Settings", "ServiceStickDriverPath", ServiceStickDriverPath)
             SaveSetting(myAppname, "Settings", "ServiceStickDriverExeName", ServiceStickDriverExeName)
