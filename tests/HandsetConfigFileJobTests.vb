@@ -173,14 +173,23 @@ Public Class HandsetConfigFileJobTests
         End Try
     End Sub
 
-    ''' <summary>Runs a job on the form's default instance, on this thread, with the dialogs answered.</summary>
+    ''' <summary>
+    ''' Runs a job on the form's default instance, on this thread, with the dialogs answered. Mono posts the
+    ''' awaited continuations of every Windows Forms thread to one control (WindowsFormsSynchronizationContext's
+    ''' invoke_control), made by the first thread of the process that made a control: while the job runs, that is
+    ''' a control of this thread.
+    ''' </summary>
     Private Sub OnForm(job As Action)
         Dim context = SynchronizationContext.Current
+        Dim invokeControl = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static)
         Dim forms = GetType(MainForm).Assembly.GetType("Handset_Config.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         TheForm = forms.MainForm
-        Using answerer As New Windows.Forms.Timer With {.Interval = 100}
+        Dim first = invokeControl.GetValue(Nothing)
+        Using answerer As New Windows.Forms.Timer With {.Interval = 100}, own As New Control
             AddHandler answerer.Tick, AddressOf Answer
             Try
+                own.CreateControl()
+                invokeControl.SetValue(Nothing, own)
                 TheForm.Show()
                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                 answerer.Start()
@@ -189,6 +198,7 @@ Public Class HandsetConfigFileJobTests
             Finally
                 answerer.Stop()
                 TheForm.Close()
+                invokeControl.SetValue(Nothing, first)
                 SynchronizationContext.SetSynchronizationContext(context)
             End Try
         End Using
