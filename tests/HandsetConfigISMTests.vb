@@ -6,18 +6,6 @@ Imports Handset_Config
 ''' </summary>
 Public Class HandsetConfigISMTests
 
-    Private Const Any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-    Private Const App = "IxsavelHandsetConfig"
-
-    ''' <summary>A Friend or Private member of the program (field, property or method).</summary>
-    Private Shared Function Member(target As Object, name As String, ParamArray args As Object()) As Object
-        Dim t = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType())
-        Dim instance = If(TypeOf target Is Type, Nothing, target)
-        If t.GetProperty(name, Any) IsNot Nothing Then Return t.GetProperty(name, Any).GetValue(instance)
-        If t.GetField(name, Any) IsNot Nothing Then Return t.GetField(name, Any).GetValue(instance)
-        Return t.GetMethod(name, Any).Invoke(instance, args)
-    End Function
-
     ''' <summary>Waits for the message a job ends with (MainForm.ShowInfo, on a thread of its own), closes it, returns it.</summary>
     Private Shared Function JobEndMessage() As String
         Dim until = Date.Now.AddSeconds(60)
@@ -46,17 +34,18 @@ Public Class HandsetConfigISMTests
         Loop
         script = Path.Combine(script, "stubs", "servicestick", "ServiceStick.py")
         Dim stick = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" --port {1} --handset 30010001:1556193397:-61:3 --step 0.01", script, port)) With {.UseShellExecute = False})
-        ' In this process HOME is fixed: the form's settings go to the runner's registry, and are put back after.
-        Dim settingsBefore = GetAllSettings(App, "Settings")
-        Dim form As Windows.Forms.Form = Nothing
-        Dim ui As New Threading.Thread(Sub()
-                                           form = Member(Member(GetType(MainForm).Assembly.GetType("Handset_Config.My.MyProject"), "Forms"), "MainForm")
-                                           Windows.Forms.Application.Run(form)
-                                       End Sub) With {.IsBackground = True}
-        ui.SetApartmentState(Threading.ApartmentState.STA)
+        Dim listening = Date.Now.AddSeconds(20)
+        Do
+            Try
+                Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Exit Do
+            Catch ex As Net.Sockets.SocketException When Date.Now < listening
+                Threading.Thread.Sleep(200)
+            End Try
+        Loop
+        Dim form = FormHost.MainForm()
         Try
-            ui.Start()
-            WaitForWindow(App)
             ' Job 1: ISM mode, the stick's address, the General tab's list of handsets in range (what its DropDown does), pick one.
             form.Invoke(Sub()
                             Member(form, "RadBtnUseISM").Checked = True
@@ -89,12 +78,7 @@ Public Class HandsetConfigISMTests
             Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %"},
                          form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text}))
         Finally
-            If form IsNot Nothing AndAlso form.IsHandleCreated Then form.Invoke(Sub() form.Close())
             stick.Kill()
-            DeleteSetting(App)
-            For i = 0 To If(settingsBefore Is Nothing, -1, settingsBefore.GetUpperBound(0))
-                SaveSetting(App, "Settings", settingsBefore(i, 0), settingsBefore(i, 1))
-            Next
         End Try
     End Sub
 

@@ -46,11 +46,14 @@ Public Class ReadConfigFromXMLTests
             End Sub
         Assert.False(operations.ReadConfigFromXML(Path.Combine(NewHome(), "missing.xml")))
         Assert.Null(received)
-        Try
-            operations.ReadConfigFromXML(file)
-        Catch ex As Exception
-            ' After the event, HandsetConfig's own part fills its MainForm, which this test host cannot create.
-        End Try
+        ' On the form's UI thread, as the menu runs it. After the event, HandsetConfig's own part fills the form,
+        ' which these made-up values (not all of them numbers) do not fit.
+        OnUi(Sub()
+                 Try
+                     operations.ReadConfigFromXML(file)
+                 Catch ex As Exception
+                 End Try
+             End Sub)
 
         Assert.NotNull(received)
         Assert.Equal("GX4711000123", received(0))
