@@ -1,12 +1,11 @@
 Imports System.Reflection
-Imports System.Threading
 Imports System.Windows.Forms
 Imports Handset_Config
 
 ''' <summary>
 ''' HandsetConfig's jobs on files, the PDF sheet, the rule check, the alarm routing and the update check,
-''' run in-process on the form's default instance (the one FileOperations and BGCheck reach) through its
-''' menu items and controls. A timer on the form's thread puts the path into each file dialog and answers
+''' run in-process on the form's default instance (the one FileOperations and BGCheck reach, FormHost) through
+''' its menu items and controls. A timer on the form's thread puts the path into each file dialog and answers
 ''' each message box, keeping "caption|text" of the boxes in Boxes.
 ''' </summary>
 Public Class HandsetConfigFileJobTests
@@ -106,6 +105,10 @@ Public Class HandsetConfigFileJobTests
                    Assert.Equal(Texts.GetString("strBGNumberOfRetries"), Ctl("TxtBGViolationHints").Text.Trim())
                    Assert.Equal(Drawing.Color.Red, Ctl("UpDownNumberOfRetries").BackColor)
                    Assert.False(Ctl("BtnSendConfig").Enabled)
+
+                   Ctl("ChkBGRules").Checked = False
+                   Assert.True(Ctl("BtnSendConfig").Enabled)
+                   Assert.Equal("", Ctl("TxtBGViolationHints").Text)
                End Sub)
     End Sub
 
@@ -154,7 +157,7 @@ Public Class HandsetConfigFileJobTests
                                        Dim until = Date.Now.AddSeconds(20)
                                        Do While Boxes.Count = 0 AndAlso Date.Now < until
                                            Application.DoEvents()
-                                           Thread.Sleep(50)
+                                           Threading.Thread.Sleep(50)
                                        Loop
                                        Return Boxes.Single().Split("|"c)(0)
                                    End Function
@@ -173,35 +176,16 @@ Public Class HandsetConfigFileJobTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Runs a job on the form's default instance, on this thread, with the dialogs answered. Mono posts the
-    ''' awaited continuations of every Windows Forms thread to one control (WindowsFormsSynchronizationContext's
-    ''' invoke_control), made by the first thread of the process that made a control: while the job runs, that is
-    ''' a control of this thread.
-    ''' </summary>
+    ''' <summary>Runs a job on the form's UI thread (FormHost), with a timer of that thread answering the dialogs.</summary>
     Private Sub OnForm(job As Action)
-        Dim context = SynchronizationContext.Current
-        Dim invokeControl = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static)
-        Dim forms = GetType(MainForm).Assembly.GetType("Handset_Config.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        TheForm = forms.MainForm
-        Dim first = invokeControl.GetValue(Nothing)
-        Using answerer As New Windows.Forms.Timer With {.Interval = 100}, own As New Control
-            AddHandler answerer.Tick, AddressOf Answer
-            Try
-                own.CreateControl()
-                invokeControl.SetValue(Nothing, own)
-                TheForm.Show()
-                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-                answerer.Start()
-                Application.DoEvents()
-                job()
-            Finally
-                answerer.Stop()
-                TheForm.Close()
-                invokeControl.SetValue(Nothing, first)
-                SynchronizationContext.SetSynchronizationContext(context)
-            End Try
-        End Using
+        TheForm = FormHost.MainForm()
+        OnUi(Sub()
+                 Using answerer As New Windows.Forms.Timer With {.Interval = 100}
+                     AddHandler answerer.Tick, AddressOf Answer
+                     answerer.Start()
+                     job()
+                 End Using
+             End Sub)
     End Sub
 
     Private SuggestedName As String = ""
