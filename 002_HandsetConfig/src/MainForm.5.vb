@@ -478,7 +478,8 @@ Partial Public Class MainForm
 
     Private Sub ShowInfo(ByVal text As String)
         ' The same text serves as both the body and the caption.
-        MessageBox.Show(text, text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ' Shown on the form's thread (this thread waits for it): under Mono a second thread's message loop takes the form's X events and hangs it.
+        Invoke(New Action(Sub() MessageBox.Show(text, text, MessageBoxButtons.OK, MessageBoxIcon.Information)))
     End Sub
 
     Private Sub _DisableButtons_()
