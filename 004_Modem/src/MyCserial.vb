@@ -342,6 +342,8 @@ Public Class MyCserial
                 If line = "OK" & vbCrLf Then
                     MyInitState = InitState.WAIT_FOR_CSCA_REPLY
                     CommandHandler("AT+CSCA?", MessageType.Command)
+                ElseIf line.Contains("ERROR") Then
+                    RaiseEvent PINWrong()
                 End If
 
 
