@@ -216,9 +216,10 @@ Public Class HandsetConfigFileJobTests
         Return GetType(MainForm).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(TheForm)
     End Function
 
-    ''' <summary>Every input of the form as "name=value", in the form's order, but the acknowledged-block ticks.</summary>
+    ''' <summary>Every input of the form as "name=value", in the form's order, but the acknowledged-block ticks and
+    ''' the list of handsets in radio range, which a load sets back by design.</summary>
     Private Function Snapshot() As List(Of String)
-        Return All(TheForm).Where(Function(c) Not c.Name.StartsWith("ChkProgress")).Select(Function(c) If(TypeOf c Is TextBoxBase, c.Name & "=" & c.Text,
+        Return All(TheForm).Where(Function(c) Not c.Name.StartsWith("ChkProgress") AndAlso c.Name <> "CbxSearchForHandsetViaISM").Select(Function(c) If(TypeOf c Is TextBoxBase, c.Name & "=" & c.Text,
                                              If(TypeOf c Is NumericUpDown, c.Name & "=" & CType(c, NumericUpDown).Value,
                                              If(TypeOf c Is CheckBox, c.Name & "=" & CType(c, CheckBox).Checked,
                                              If(TypeOf c Is ComboBox, c.Name & "=" & CType(c, ComboBox).SelectedIndex & CType(c, ComboBox).Text, Nothing))))).
