@@ -44,8 +44,9 @@ Public Class HandsetConfigISMTests
                 Threading.Thread.Sleep(200)
             End Try
         Loop
-        Dim form = FormHost.MainForm()
+        Dim form As MainForm = Nothing
         Try
+            form = FormHost.MainForm()
             ' Job 1: ISM mode, the stick's address, the General tab's list of handsets in range (what its DropDown does), pick one.
             form.Invoke(Sub()
                             Member(form, "RadBtnUseISM").Checked = True
