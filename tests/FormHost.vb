@@ -37,6 +37,21 @@ Public Module FormHost
         Return Form
     End Function
 
+    ''' <summary>Waits for the message box a job ends with (MainForm.ShowInfo), presses its OK, returns its text.</summary>
+    Public Function JobEndMessage(seconds As Integer) As String
+        Dim form = MainForm()
+        Dim box As Windows.Forms.Form = Nothing
+        WaitFor(Function()
+                    box = form.Invoke(Function() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).FirstOrDefault(Function(f) f IsNot form))
+                    Return box IsNot Nothing
+                End Function, "the job's end", seconds)
+        Return form.Invoke(Function()
+                               Dim text = box.Text
+                               box.Controls.OfType(Of Windows.Forms.Button).First().PerformClick()
+                               Return text
+                           End Function)
+    End Function
+
     ''' <summary>Runs code on the form's UI thread, as the program's own handlers run.</summary>
     Public Function OnUi(Of T)(code As Func(Of T)) As T
         Return DirectCast(MainForm().Invoke(code), T)

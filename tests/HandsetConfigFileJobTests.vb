@@ -230,12 +230,4 @@ Public Class HandsetConfigFileJobTests
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
     End Function
 
-    Private Shared Function FreePort() As Integer
-        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        listener.Start()
-        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
-        listener.Stop()
-        Return port
-    End Function
-
 End Class

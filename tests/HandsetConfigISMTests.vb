@@ -6,33 +6,10 @@ Imports Handset_Config
 ''' </summary>
 Public Class HandsetConfigISMTests
 
-    ''' <summary>Waits for the message a job ends with (MainForm.ShowInfo, on a thread of its own), closes it, returns it.</summary>
-    Private Shared Function JobEndMessage() As String
-        Dim until = Date.Now.AddSeconds(60)
-        Do
-            For Each message In {"The job was successful.", "The job failed. Is the password right?", "The job was not successful.", "The job was aborted."}
-                Dim id = Xdotool("search --onlyvisible --name """ & message & """")
-                If id <> "" Then
-                    Xdotool("key --window " & id.Split(ControlChars.Lf)(0) & " Return")
-                    Return message
-                End If
-            Next
-            Threading.Thread.Sleep(300)
-        Loop While Date.Now < until
-        Return "no message"
-    End Function
-
     <Fact>
     Public Sub WritingAConfigurationOverISMAndReadingItBackFillsTheFormFromTheHandset()
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        Dim script = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(script, "stubs", "servicestick", "ServiceStick.py"))
-            script = Path.GetDirectoryName(script.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        script = Path.Combine(script, "stubs", "servicestick", "ServiceStick.py")
+        Dim port = FreePort()
+        Dim script = Path.Combine(RepoRoot(), "stubs", "servicestick", "ServiceStick.py")
         Dim stick = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" --port {1} --handset 30010001:1556193397:-61:3 --step 0.01", script, port)) With {.UseShellExecute = False})
         Dim listening = Date.Now.AddSeconds(20)
         Do
@@ -68,14 +45,14 @@ Public Class HandsetConfigISMTests
                             Member(form, "SetAllSMSToUnAckOrUnack", False)
                             Member(form, "SendConfigViaISM")
                         End Sub)
-            Assert.Equal("The job was successful.", JobEndMessage())
+            Assert.Equal("The job was successful.", JobEndMessage(60))
             form.Invoke(Sub()
                             Member(form, "txtDeviceName").Text = "changed here"
                             Member(form, "SetAllSMSToUnAckOrUnack", False)
                             Member(form, "DisableButtons")
                             Member(form, "ReadConfigViaISM")
                         End Sub)
-            Assert.Equal("The job was successful.", JobEndMessage())
+            Assert.Equal("The job was successful.", JobEndMessage(60))
             Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %"},
                          form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text}))
         Finally

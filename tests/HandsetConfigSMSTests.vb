@@ -10,34 +10,9 @@ Public Class HandsetConfigSMSTests
     Private Const App = "IxsavelHandsetConfig"
     Private Const Handset = "+491701234567"
 
-    Private Shared Sub WaitFor(condition As Func(Of Boolean), what As String, seconds As Integer)
-        Dim until = Date.Now.AddSeconds(seconds)
-        Do Until condition()
-            If Date.Now > until Then Throw New TimeoutException("waited in vain for " & what)
-            Threading.Thread.Sleep(200)
-        Loop
-    End Sub
-
-    ''' <summary>Waits for the message box a job ends with (MainForm.ShowInfo), presses its OK, returns its text.</summary>
-    Private Shared Function JobEndMessage(form As Windows.Forms.Form, seconds As Integer) As String
-        Dim box As Windows.Forms.Form = Nothing
-        WaitFor(Function()
-                    box = form.Invoke(Function() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).FirstOrDefault(Function(f) f IsNot form))
-                    Return box IsNot Nothing
-                End Function, "the job's end", seconds)
-        Return form.Invoke(Function()
-                               Dim text = box.Text
-                               box.Controls.OfType(Of Windows.Forms.Button).First().PerformClick()
-                               Return text
-                           End Function)
-    End Function
-
     <Fact>
     Public Sub WritingAllStagesBySMSAndReadingThemBackFillsTheFormFromTheHandset()
-        Dim root = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(root, "stubs", "modem", "gsm_modem.py"))
-            root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
+        Dim root = RepoRoot()
         Dim folder = NewHome()
         Dim link = Path.Combine(folder, "modem")
         Dim info As New ProcessStartInfo("python3", String.Format("""{0}"" --link ""{1}"" --handset {2}", Path.Combine(root, "stubs", "modem", "gsm_modem.py"), link, Handset)) With {.UseShellExecute = False}
@@ -77,7 +52,7 @@ Public Class HandsetConfigSMSTests
                             Member(form, "SetAllSMSToUnAckOrUnack", False)
                             Member(form, "TransmitStage1")
                         End Sub)
-            Assert.Equal("The job was successful.", JobEndMessage(form, 120))
+            Assert.Equal("The job was successful.", JobEndMessage(120))
             Assert.Equal("30010001", form.Invoke(Function() Member(form, "TxtDeviceSerialNumber").Text))
 
             ' Job 6 (read): values changed here only come back as the handset holds them.
@@ -87,7 +62,7 @@ Public Class HandsetConfigSMSTests
                             Next
                             Member(form, "BtnReadConfig").PerformClick()
                         End Sub)
-            Assert.Equal("The job was successful.", JobEndMessage(form, 60))
+            Assert.Equal("The job was successful.", JobEndMessage(60))
             Assert.Equal(written, CType(values(), String()))
         Finally
             If form IsNot Nothing Then form.Invoke(Sub() Member(form, "Port").Closeport())
@@ -100,10 +75,7 @@ Public Class HandsetConfigSMSTests
     Public Sub AWrongSimPinIsReportedAsSuch()
         Dim folder = NewHome()
         Dim link = Path.Combine(folder, "modem")
-        Dim root = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(root, "stubs", "modem", "gsm_modem.py"))
-            root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
+        Dim root = RepoRoot()
         Dim info As New ProcessStartInfo("python3", String.Format("""{0}"" --link ""{1}"" --pin 1234", Path.Combine(root, "stubs", "modem", "gsm_modem.py"), link)) With {.UseShellExecute = False}
         info.EnvironmentVariables.Remove("LD_PRELOAD")
         Dim standIn = Process.Start(info)

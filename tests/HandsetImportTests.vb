@@ -16,10 +16,7 @@ Public Class HandsetImportTests
         Private ReadOnly Server As Process
 
         Public Sub New()
-            Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            probe.Start()
-            Port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-            probe.Stop()
+            Port = FreePort()
             Dim info As New ProcessStartInfo("python3", String.Format("""{0}"" --port {1} --password secret --data ""{2}"" --database DCC",
                                                                       Path.Combine(RepoRoot(), "stubs", "tds", "tds_server.py"), Port, DataDir))
             info.UseShellExecute = False
@@ -44,28 +41,12 @@ Public Class HandsetImportTests
             Return CInt(Query("SELECT COUNT(*) FROM [dbo].[" & table & "]").Rows(0)(0))
         End Function
 
-        Public Sub WaitFor(condition As Func(Of Boolean), what As String)
-            Dim until = Date.Now.AddSeconds(30)
-            Do Until condition()
-                If Date.Now > until Then Throw New TimeoutException(what)
-                Threading.Thread.Sleep(300)
-            Loop
-        End Sub
-
         Public Sub Dispose() Implements IDisposable.Dispose
             Server.Kill()
             Server.WaitForExit()
             SqlConnection.ClearAllPools()
         End Sub
     End Class
-
-    Private Shared Function RepoRoot() As String
-        Dim root = AppDomain.CurrentDomain.BaseDirectory
-        Do Until Directory.Exists(Path.Combine(root, "stubs"))
-            root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Return root
-    End Function
 
     ''' <summary>Starts HandsetImport with its settings pointing at the stand-in.</summary>
     Private Shared Function StartHandsetImport(server As TdsServer, Optional database As String = "DCC") As Process
@@ -95,7 +76,7 @@ Public Class HandsetImportTests
                 Threading.Thread.Sleep(1500)
                 Xdotool("type --delay 20 """ & Path.Combine(RepoRoot(), "tests", "data", "HandsetImport-saved.xml") & """")
                 Xdotool("key Return")
-                server.WaitFor(Function() server.Count("PhoneGXVoice") = 6, "the import did not reach the last slot")
+                WaitFor(Function() server.Count("PhoneGXVoice") = 6, "the import did not reach the last slot")
 
                 Dim device = server.Query("SELECT Device_ID, BS, NE1 FROM [dbo].[Device]")
                 Assert.Equal("GX4711000123|+491701234567", device.Rows(0)(1) & "|" & device.Rows(0)(2))
@@ -137,7 +118,7 @@ Public Class HandsetImportTests
                     Click(window, 439, 125)
                     Click(window, 340, 145)     ' first entry, +4911
                     Click(window, 507, 124)     ' Delete Device
-                    server.WaitFor(Function() server.Count("Device") = 1, "no device was deleted")
+                    WaitFor(Function() server.Count("Device") = 1, "no device was deleted")
                     Assert.Equal("+4922", server.Query("SELECT NE1 FROM [dbo].[Device]").Rows(0)(0))
                     Assert.Equal(1, server.Count("Configuration"))
                     Assert.Equal(1, server.Count("PhoneBookSlots"))
@@ -161,10 +142,10 @@ Public Class HandsetImportTests
                 ' first entry is chosen with the keyboard.
                 Click(window, 245, 37)          ' Select DB: sp_databases
                 Xdotool("key Down Return")
-                server.WaitFor(Function() setting("Database") = "DCC", "DCC was not offered")
+                WaitFor(Function() setting("Database") = "DCC", "DCC was not offered")
                 Click(window, 699, 37)          ' Address of SQL-Server: the scan
                 Xdotool("key Down Return")
-                server.WaitFor(Function() setting("Serveraddress") = ".\SQLEXPRESS", ".\SQLEXPRESS was not offered")
+                WaitFor(Function() setting("Serveraddress") = ".\SQLEXPRESS", ".\SQLEXPRESS was not offered")
                 Assert.False(program.HasExited)
             Finally
                 If Not program.HasExited Then program.Kill()

@@ -18,7 +18,7 @@ Public Class ModemDialogueTests
 
         Public Sub New(pin As String)
             Directory.CreateDirectory(Path.Combine(Folder, "inbox"))
-            Dim script = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "modem", "gsm_modem.py")
+            Dim script = Path.Combine(RepoRoot(), "stubs", "modem", "gsm_modem.py")
             Dim args = String.Format("""{0}"" --link ""{1}"" --sent ""{2}"" --inbox ""{3}""", script, Link, SentFile, Path.Combine(Folder, "inbox"))
             If pin IsNot Nothing Then args &= " --pin " & pin
             Dim info As New ProcessStartInfo("python3", args) With {.UseShellExecute = False}
@@ -45,14 +45,6 @@ Public Class ModemDialogueTests
             Directory.Delete(Folder, True)
         End Sub
     End Class
-
-    Private Shared Sub WaitFor(condition As Func(Of Boolean), what As String, Optional seconds As Integer = 40)
-        Dim until = Date.Now.AddSeconds(seconds)
-        While Not condition()
-            If Date.Now > until Then Throw New TimeoutException("waited in vain for " & what)
-            Threading.Thread.Sleep(100)
-        End While
-    End Sub
 
     <Fact>
     Public Sub InitWithAndWithoutPin_SendAndReceive()

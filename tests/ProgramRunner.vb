@@ -22,6 +22,33 @@ Public Module ProgramRunner
         Return Process.Start(info)
     End Function
 
+    ''' <summary>The repository's root folder, the one that holds stubs/.</summary>
+    Public Function RepoRoot() As String
+        Dim root = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(root, "stubs"))
+            root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return root
+    End Function
+
+    ''' <summary>A TCP port on 127.0.0.1 that nothing listens on now.</summary>
+    Public Function FreePort() As Integer
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        Return port
+    End Function
+
+    ''' <summary>Waits until the condition holds; throws after the given seconds.</summary>
+    Public Sub WaitFor(condition As Func(Of Boolean), what As String, Optional seconds As Integer = 40)
+        Dim until = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            If Date.Now > until Then Throw New TimeoutException("waited in vain for " & what)
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
+
     ''' <summary>Runs xdotool with the given arguments and returns what it printed.</summary>
     Public Function Xdotool(args As String) As String
         Dim info As New ProcessStartInfo("xdotool", args)
