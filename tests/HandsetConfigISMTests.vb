@@ -55,6 +55,14 @@ Public Class HandsetConfigISMTests
             Assert.Equal("The job was successful.", JobEndMessage(60))
             Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %"},
                          form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text}))
+
+            ' Job 3: Service Stick > Delete config, OK: the handset ignores a wrong password, then deletes with the right one.
+            For Each pair In {({"WRONG2", "The job failed. Is the password right?"}), ({"ABCDE", "The job was successful."})}
+                form.Invoke(Sub() Member(form, "TxtDeviceAccessPW").Text = pair(0))
+                form.BeginInvoke(Sub() Member(form, "DeleteConfigToolStripMenuItem").PerformClick())
+                Assert.Equal("Are you sure ?", JobEndMessage(20))
+                Assert.Equal(pair(1), JobEndMessage(60))
+            Next
         Finally
             stick.Kill()
         End Try

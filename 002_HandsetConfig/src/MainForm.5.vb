@@ -398,6 +398,8 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
+        SetAllSMSToUnAckOrUnack(False)
+
         DeleteConfigViaISM()
     End Sub
 
