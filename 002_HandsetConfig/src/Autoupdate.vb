@@ -4,6 +4,7 @@ Public Class Autoupdate
     Public Event VersionCheckFinished(Version As String)
     Public Event DownloadSuccessful(Filename As String)
     Public Event ErrorOnAutoUpdate(strError As String)
+    Private Shared ReadOnly SharedClient As HttpClient = New HttpClient()
 
     Public Function DoUpdate(strUri As String, Filename As String) As Boolean
         DownloadFile(strUri, Filename)
@@ -17,7 +18,7 @@ Public Class Autoupdate
 
     Private Async Sub CheckForUpdate(strUri As String)
         Dim result As String
-        Dim client As HttpClient = New HttpClient()
+        Dim client As HttpClient = SharedClient
         Dim address As Uri = New Uri(strUri)
         result = "0"
 
@@ -33,7 +34,7 @@ Public Class Autoupdate
     End Sub
 
     Private Async Sub DownloadFile(strUri As String, Filename As String)
-        Dim client As HttpClient = New HttpClient()
+        Dim client As HttpClient = SharedClient
         Dim address As Uri = New Uri(strUri)
         Dim asyncData As Stream
 
@@ -49,6 +50,7 @@ Public Class Autoupdate
         Try
             fStream = New FileStream(Filename, FileMode.Create)
         Catch ex As Exception
+            asyncData.Close()
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End Try
