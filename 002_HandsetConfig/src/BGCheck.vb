@@ -62,9 +62,9 @@ Public Class BGCheck
             MainForm.UpDownTimeAlarm.BackColor = BGColorOK
             MainForm.LblTimeAlarm.ForeColor = BGColorFont
         End If
-        ' BGViolationFound is ByRef and may already be True from a check run earlier by the
-        ' caller. In that case the pre-alarm field turns red even if all three sums above pass.
-        If BGViolationFound = True Then
+        ' The pre-alarm field turns red only when one of the three sums above fails, regardless
+        ' of any earlier check run by the caller.
+        If MainForm.UpDownPosDownAlarm.Value + MainForm.UpDownPreAlarm.Value > 90 Or MainForm.UpDownNoMotionAlarm.Value + MainForm.UpDownPreAlarm.Value > 90 Or MainForm.UpDownTimeAlarm.Value + MainForm.UpDownPreAlarm.Value > 30 * 60 Then
             MainForm.UpDownPreAlarm.BackColor = BGColorNOK
             MainForm.LblPreAlarm.ForeColor = BGColorNOK
         Else
@@ -93,8 +93,8 @@ Public Class BGCheck
         Dim BGColorNOK As Color = Color.Red
         Dim BGColorFont As Color = SystemColors.ControlText
 
-        ' Sensor test index 2 always fails. The mode block below writes the same two controls
-        ' again, so their final color comes from that block, while the text added here stays.
+        ' Sensor test index 2 always fails. The mode block below may write the same two controls
+        ' again, but it never resets the red set here for index 2, and the text added here stays.
         If MainForm.CbxSensorTest.SelectedIndex = 2 Then
             MainForm.CbxSensorTest.BackColor = BGColorNOK
             MainForm.LblSensorTest.ForeColor = BGColorNOK
@@ -113,7 +113,7 @@ Public Class BGCheck
                 MainForm.LblSensorTest.ForeColor = BGColorNOK
                 BGViolationFound = True
                 ViolationText = ViolationText & My.Resources.Resources.strBGNoLocationActive & vbNewLine
-            Else
+            ElseIf MainForm.CbxSensorTest.SelectedIndex <> 2 Then
                 MainForm.CbxSensorTest.BackColor = BGColorOK
                 MainForm.LblSensorTest.ForeColor = BGColorFont
             End If
