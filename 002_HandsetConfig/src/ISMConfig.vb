@@ -37,9 +37,12 @@ Public Class ISMConfig
         Catch ex As Exception
             Debug.Print(ex.ToString)
             Return False
+        Finally
+            client.Dispose()
         End Try
 
         Dim bytes = response.Content.ReadAsByteArrayAsync().Result
+        response.Dispose()
 
         Return True
     End Function
@@ -82,9 +85,12 @@ Public Class ISMConfig
         Catch ex As Exception
             Debug.Print(ex.ToString)
             Return False
+        Finally
+            client.Dispose()
         End Try
 
         Dim bytes = response.Content.ReadAsByteArrayAsync().Result
+        response.Dispose()
 
         ' The string passed here narrows to its first character, so lines split on CR only and
         ' each later line starts with LF, which the loop strips.
@@ -166,9 +172,12 @@ Public Class ISMConfig
         Catch ex As Exception
             Debug.Print(ex.ToString)
             Return False
+        Finally
+            client.Dispose()
         End Try
 
         Dim bytes = response.Content.ReadAsByteArrayAsync().Result
+        response.Dispose()
 
         ISMResponse = System.Text.Encoding.ASCII.GetString(bytes).Split(vbCrLf)
 
@@ -209,6 +218,8 @@ Public Class ISMConfig
         Try
             handsetlist = Await handsets.GetStringAsync(handsetupdateurl)
         Catch ex As Exception
+        Finally
+            handsets.Dispose()
         End Try
 
         ' Element 0 is the page text before the first marker and is skipped; each later element
@@ -219,9 +230,13 @@ Public Class ISMConfig
 
             For x As Integer = 1 To splithandsets.Length - 1
 
-                ' Cuts at the last " -->" in the element; an element without it makes Remove
-                ' throw.
-                splithandsets(x) = splithandsets(x).Remove(splithandsets(x).LastIndexOf(" -->"))
+                ' Cuts at the last " -->" in the element; an element without it is emptied and
+                ' skipped below.
+                If splithandsets(x).LastIndexOf(" -->") < 0 Then
+                    splithandsets(x) = ""
+                Else
+                    splithandsets(x) = splithandsets(x).Remove(splithandsets(x).LastIndexOf(" -->"))
+                End If
 
             Next
 
@@ -230,8 +245,9 @@ Public Class ISMConfig
                 For x As Integer = 1 To splithandsets.Length - 1
 
                     ' Expects five fields split by single spaces: serial, RSSI, hardware revision,
-                    ' firmware hash, firmware date. Fewer throw; extras are ignored.
+                    ' firmware hash, firmware date. Fewer are skipped; extras are ignored.
                     handsetfields = Split(splithandsets(x), " ")
+                    If handsetfields.Length < 5 Then Continue For
 
                     handsetitem = New ISMHandsets
 
