@@ -19,6 +19,7 @@ Partial Public Class MainForm
             ChkRouteShaloshBatEmpty.CheckedChanged, ChkRouteSOSDialed.CheckedChanged, _
             ChkRouteTiltAlarm.CheckedChanged, ChkRouteTimeAlarm.CheckedChanged, _
             ChkRouteWatchmenMode.CheckedChanged, ChkReppollinoLifecheck.CheckedChanged
+        If FillingAlarmRoutingCheckboxes Then Return
         ' Each box adds its own power of two, so the sum equals a bitwise Or. For example, panic
         ' button 8 plus tilt 2048 gives 2056. Bits 0, 4, 5 and 20 (values 1, 16, 32 and 1048576)
         ' have no box, so they are always written as zero here. The values must stay the same as
@@ -165,8 +166,7 @@ Partial Public Class MainForm
         End If
 
         ' Both blocks are marked unacknowledged whichever destination changed. This also happens
-        ' when the boxes are only being refilled for another destination, or when nothing is
-        ' selected.
+        ' when nothing is selected.
         SetKXAckOrUnackInvoker(KXTypes.KXC1, False)
         SetKXAckOrUnackInvoker(KXTypes.KXC2, False)
 
@@ -186,63 +186,68 @@ Partial Public Class MainForm
         FillAlarmRoutingCheckboxesFromKXCBitmask(ListBox1.SelectedIndex)
     End Sub
 
+    Private FillingAlarmRoutingCheckboxes As Boolean = False
+
     Private Sub FillAlarmRoutingCheckboxesFromKXCBitmask(ByVal ListBoxIndex As Integer)
 
-        ' The mask is read once, before any box changes. Each Checked assignment below fires
-        ' ChkAlarmRoutingCheckedChange, which rebuilds the mask from the boxes set so far and
-        ' writes it to the selected destination. Reading the stored value again for each box would
-        ' pick up those partial writes. After the last box, the stored value is the full mask
-        ' again, minus any bits that no box covers.
+        ' The mask is read once, before any box changes. While the boxes are refilled,
+        ' ChkAlarmRoutingCheckedChange returns at once, so the stored value, including any bits
+        ' that no box covers, stays as it is and no block is marked as changed.
         Dim bin As String = GetKXCBitmaskFromSelectedIndex(ListBoxIndex)
 
-        ChkRouteBat20Percent.Checked = ( _
-            (bin And &H2) <> 0)
-        ChkRouteBeaconBatLow.Checked = ( _
-            (bin And &H2000) <> 0)
-        ChkRouteCrashAlarm.Checked = ( _
-            (bin And &H800000) <> 0)
-        ChkRouteDeviceLost.Checked = ( _
-            (bin And &H1000000) <> 0)
-        ChkRouteDeviceOff.Checked = ( _
-            (bin And &H8000) <> 0)
-        ChkRouteDeviceOn.Checked = ( _
-            (bin And &H10000) <> 0)
-        ChkRouteGeofencing.Checked = ( _
-            (bin And &H400000) <> 0)
-        ChkRouteLifecheck.Checked = ( _
-            (bin And &H20000) <> 0)
-        ChkRouteNoMotionAlarm.Checked = ( _
-            (bin And &H400) <> 0)
-        ChkRouteRedButtonAlarm.Checked = ( _
-            (bin And &H100) <> 0)
-        ChkRouteSensorTestFailed.Checked = ( _
-            (bin And &H4000) <> 0)
-        ChkRouteShaloshBatEmpty.Checked = ( _
-            (bin And &H40000) <> 0)
-        ChkRouteSOSDialed.Checked = ( _
-            (bin And &H200000) <> 0)
-        ChkRouteTiltAlarm.Checked = ( _
-            (bin And &H800) <> 0)
-        ChkRouteTimeAlarm.Checked = ( _
-            (bin And &H200) <> 0)
-        ChkRouteWatchmenMode.Checked = ( _
-            (bin And &H1000) <> 0)
-        ChkRouteAlarmReset.Checked = ( _
-            (bin And &H4) <> 0)
-        ChkRoutePanicButton.Checked = ( _
-            (bin And &H8) <> 0)
-        ChkRouteGreenButton.Checked = ( _
-            (bin And &H40) <> 0)
-        ChkRouteBlackButton.Checked = ( _
-            (bin And &H80) <> 0)
-        ChkRouteDeviceOutOfCharger.Checked = ( _
-            (bin And &H2000000) <> 0)
-        ChkRouteDeviceInCharger.Checked = ( _
-            (bin And &H4000000) <> 0)
-        ChkRouteEscapeAlarm.Checked = ( _
-            (bin And &H8000000) <> 0)
-        ChkReppollinoLifecheck.Checked = ( _
-            (bin And &H10000000) <> 0)
+        FillingAlarmRoutingCheckboxes = True
+        Try
+            ChkRouteBat20Percent.Checked = ( _
+                (bin And &H2) <> 0)
+            ChkRouteBeaconBatLow.Checked = ( _
+                (bin And &H2000) <> 0)
+            ChkRouteCrashAlarm.Checked = ( _
+                (bin And &H800000) <> 0)
+            ChkRouteDeviceLost.Checked = ( _
+                (bin And &H1000000) <> 0)
+            ChkRouteDeviceOff.Checked = ( _
+                (bin And &H8000) <> 0)
+            ChkRouteDeviceOn.Checked = ( _
+                (bin And &H10000) <> 0)
+            ChkRouteGeofencing.Checked = ( _
+                (bin And &H400000) <> 0)
+            ChkRouteLifecheck.Checked = ( _
+                (bin And &H20000) <> 0)
+            ChkRouteNoMotionAlarm.Checked = ( _
+                (bin And &H400) <> 0)
+            ChkRouteRedButtonAlarm.Checked = ( _
+                (bin And &H100) <> 0)
+            ChkRouteSensorTestFailed.Checked = ( _
+                (bin And &H4000) <> 0)
+            ChkRouteShaloshBatEmpty.Checked = ( _
+                (bin And &H40000) <> 0)
+            ChkRouteSOSDialed.Checked = ( _
+                (bin And &H200000) <> 0)
+            ChkRouteTiltAlarm.Checked = ( _
+                (bin And &H800) <> 0)
+            ChkRouteTimeAlarm.Checked = ( _
+                (bin And &H200) <> 0)
+            ChkRouteWatchmenMode.Checked = ( _
+                (bin And &H1000) <> 0)
+            ChkRouteAlarmReset.Checked = ( _
+                (bin And &H4) <> 0)
+            ChkRoutePanicButton.Checked = ( _
+                (bin And &H8) <> 0)
+            ChkRouteGreenButton.Checked = ( _
+                (bin And &H40) <> 0)
+            ChkRouteBlackButton.Checked = ( _
+                (bin And &H80) <> 0)
+            ChkRouteDeviceOutOfCharger.Checked = ( _
+                (bin And &H2000000) <> 0)
+            ChkRouteDeviceInCharger.Checked = ( _
+                (bin And &H4000000) <> 0)
+            ChkRouteEscapeAlarm.Checked = ( _
+                (bin And &H8000000) <> 0)
+            ChkReppollinoLifecheck.Checked = ( _
+                (bin And &H10000000) <> 0)
+        Finally
+            FillingAlarmRoutingCheckboxes = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -655,6 +660,7 @@ Partial Public Class MainForm
         Else
             KX7Out.AllwaysHandsfree = "0"
         End If
+        SetKXAckOrUnackInvoker(KXTypes.KX7, False)
     End Sub
 
     'Setting voice announce language
