@@ -151,7 +151,7 @@ Partial Public Class MainForm
             grpBoxAdvPhonebook1.Enabled = False
             GrpVoiceBoxDetection.Enabled = False
             cbxPlainTextSMSLanguage.Enabled = True
-            ChkPlaintextSMS.Enabled = False
+            ChkPlaintextSMS.Enabled = True
             txtRedbuttonVoicecall.Enabled = True
             txtGreenbuttonVoicecall.Enabled = True
             txtBlackbuttonVoicecall.Enabled = True
@@ -559,6 +559,7 @@ Partial Public Class MainForm
         UpDownPrioVoice14.Value = 0
         UpDownPrioVoice15.Value = 0
         UpDownPrioVoice16.Value = 0
+        UpDownTCPPrio.Value = 0
         UpDownHTTPPrio.Value = 0
         UpDownISMGatewayPrio.Value = 0
     End Sub
