@@ -121,7 +121,7 @@ Partial Public Class MainForm
 
         ' Newer blocks are requested only when the handset's firmware date reaches these
         ' thresholds. A block the firmware does not know would not be read back.
-        If (SelectedHandSetFromISMList.Firmwaredate > 1528905399) Then
+        If (SelectedHandSetFromISMList.Firmwaredate >= 1528905399) Then
             cfgstring += "#KXA2;"
         End If
         If SelectedHandSetFromISMList.Firmwaredate >= 1535724906 Then
