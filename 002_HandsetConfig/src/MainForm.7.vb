@@ -24,7 +24,7 @@ Partial Public Class MainForm
         ElseIf KX7.PosixTimeZone = "AST-3" Then
             CbxTimeZone.SelectedIndex = 5
         ElseIf KX7.PosixTimeZone = "NDEF-02" Then
-            CbxTimeZone.SelectedIndex = 4
+            CbxTimeZone.SelectedIndex = 6
         End If
 
         ' NumericUpDown.Value rejects values outside the control's Minimum..Maximum. These three
