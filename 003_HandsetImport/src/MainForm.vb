@@ -21,6 +21,7 @@ Public Class MainForm
     ''' </summary>
     Private MyAppName As String = "HandsetImport"
     Private maxCmdTimeOut As String = ""
+    Private dbScanThread As Thread
 
     Public Enum ConfigReplyType
         SMS = 0
@@ -836,13 +837,14 @@ Public Class MainForm
     ''' dropdown stays responsive.
     ''' </summary>
     Private Sub CbxDatabaseName_DropDown(sender As Object, e As EventArgs) Handles cbxDatabaseName.DropDown
+        If dbScanThread IsNot Nothing AndAlso dbScanThread.IsAlive Then Exit Sub
         cbxDatabaseName.Items.Clear()
         cbxDatabaseName.Items.Add("searching...")
 
         'start scan for database environment
         Try
-            Dim mythread As New Threading.Thread(AddressOf ScanForSQLDatabases)
-            mythread.Start()
+            dbScanThread = New Threading.Thread(AddressOf ScanForSQLDatabases)
+            dbScanThread.Start()
 
         Catch Exception As Exception
             MsgBox(Exception.Message)
@@ -853,12 +855,10 @@ Public Class MainForm
     ''' <summary>
     ''' Connects to master with the current server and credentials and lists databases via
     ''' sp_databases. It leaves out the system databases and one backup database by name. Runs on a
-    ''' worker thread and updates cbxDatabaseName directly. A connection error is shown and ends the
+    ''' worker thread and updates cbxDatabaseName through Invoke. A connection error is shown and ends the
     ''' scan with the "searching..." entry still listed.
     ''' </summary>
     Private Sub ScanForSQLDatabases()
-
-        Control.CheckForIllegalCrossThreadCalls = False
 
         Dim csb_modify As New SqlConnectionStringBuilder With {
             .DataSource = csb.DataSource,
@@ -875,30 +875,37 @@ Public Class MainForm
             sqlconn.Open()
         Catch Exception As Exception
             MsgBox(Exception.Message)
-            Cursor = Cursors.Default
+            Me.Invoke(New MethodInvoker(Sub() Cursor = Cursors.Default))
             Exit Sub
         End Try
 
         ' State 0 is ConnectionState.Closed.
         If sqlconn.State = 0 Then
-            Cursor = Cursors.Default
+            Me.Invoke(New MethodInvoker(Sub() Cursor = Cursors.Default))
             Exit Sub
         End If
 
         Try
             Dim sqlReader As SqlDataReader = sqlcmd.ExecuteReader()
-            If sqlReader.HasRows = True Then
-                cbxDatabaseName.Items.Clear()
+            Dim hasRows As Boolean = sqlReader.HasRows
+            Dim names As New List(Of Object)
+            If hasRows = True Then
                 While sqlReader.Read
                     If sqlReader("Database_Name").ToString <> "BackupScheduledTasks_{071771B5-D149-430C-B2C9-398DFEF12DE9}" And sqlReader("Database_Name").ToString <> "master" And
                             sqlReader("Database_Name").ToString <> "model" And sqlReader("Database_Name").ToString <> "msdb" And sqlReader("Database_Name").ToString <> "tempdb" Then
-                        cbxDatabaseName.Items.Add(sqlReader("Database_Name"))
+                        names.Add(sqlReader("Database_Name"))
                     End If
                 End While
             End If
-            If cbxDatabaseName.Items.Count = 0 Then
-                cbxDatabaseName.Items.Add("no database found.")
-            End If
+            Me.Invoke(New MethodInvoker(Sub()
+                                            If hasRows Then cbxDatabaseName.Items.Clear()
+                                            For Each name As Object In names
+                                                cbxDatabaseName.Items.Add(name)
+                                            Next
+                                            If cbxDatabaseName.Items.Count = 0 Then
+                                                cbxDatabaseName.Items.Add("no database found.")
+                                            End If
+                                        End Sub))
         Catch Exception As Exception
             MsgBox(Exception.Message)
         End Try
@@ -1000,9 +1007,8 @@ Public Class MainForm
         sqlquery &= "           ,0"
         sqlquery &= "           ,0"
         sqlquery &= "			);"
-        ' The ID is looked up by NE1 with no ORDER BY. If an earlier Device row has the same
-        ' number, the server decides which row comes first.
-        sqlquery &= String.Format("SELECT Device_ID from [dbo].[Device] where NE1 = '{0}'", EscapeSql(PhoneNumber))
+        ' The newest Device row with this number is the one inserted above.
+        sqlquery &= String.Format("SELECT MAX(Device_ID) from [dbo].[Device] where NE1 = '{0}'", EscapeSql(PhoneNumber))
 
         'execute SQL querry
         '& result
@@ -1112,9 +1118,8 @@ Public Class MainForm
         sqlquery &= ",[RingCountTillAccept])"
         sqlquery &= "VALUES"
         sqlquery &= String.Format("({0}", Configuration_ID)
-        ' Local time built from Now without zero padding, so single-digit month, day, hour, minute
-        ' or second parts appear as one digit.
-        sqlquery &= String.Format(",'{0}-{1}-{2} {3}:{4}:{5}.000'", Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
+        ' Local time read once from Now, written in zero-padded ISO 8601 form.
+        sqlquery &= String.Format(",'{0}.000'", Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
         sqlquery &= String.Format(",{0}", BC)
         ' The same device password goes into both BP_New and BP.
         sqlquery &= String.Format(",'{0}'", EscapeSql(Password))
@@ -1620,7 +1625,7 @@ Public Class MainForm
         dt_recordid = MyMSSQLClass.ExecuteSQLCommandWithDataTableResult(csb, sqlquery, 60, errcode)
         If errcode <> 0 Then
             'sql-error
-            Return False
+            Return ""
         Else
             'sql-success
             If dt_recordid.Rows.Count > 0 Then
