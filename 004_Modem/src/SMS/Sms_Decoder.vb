@@ -115,7 +115,7 @@ Namespace Decoder
 
     ''' <summary>
     ''' The values are decimal forms of the information-element identifiers, e.g. Text_Formatting 10
-    ''' = 0x0A and RFC_822_E_Mail_Header 112 = 0x70. Compare them against the header byte as a
+    ''' = 0x0A and RFC_822_E_Mail_Header 32 = 0x20. Compare them against the header byte as a
     ''' number.
     ''' </summary>
     Public Enum HeaderIdentifiers As Integer
@@ -139,18 +139,18 @@ Namespace Decoder
         Small_Picture = 17
         Variable_Picture = 18
         Reserved_for_future_EMS_features = 19
-        Objekt_Distribution_Indicator = 20
-        Standard_WVG_object = 21
-        Character_Size_WVG_object = 22
-        Extended_Object = 23
-        Reused_Extended_Object = 24
-        Compression_Control = 25
-        Reserved_for_future_EMS_features_2 = 26
-        User_prompt_indicator = 32
-        Extended_Object_Data_Request_Command = 33
-        RFC_822_E_Mail_Header = 112
-        Hyperlink_format_element = 113
-        Reply_Address_Element = 114
+        Objekt_Distribution_Indicator = 23
+        Standard_WVG_object = 24
+        Character_Size_WVG_object = 25
+        Extended_Object = 20
+        Reused_Extended_Object = 21
+        Compression_Control = 22
+        Reserved_for_future_EMS_features_2 = 27
+        User_prompt_indicator = 19
+        Extended_Object_Data_Request_Command = 26
+        RFC_822_E_Mail_Header = 32
+        Hyperlink_format_element = 33
+        Reply_Address_Element = 34
         Enhanced_Voice_Data_Format_Class_0 = 128
         Enhanced_Voice_Data_Format_Class_1 = 129
         Enhanced_Voice_Data_Format_Class_2 = 130
