@@ -137,6 +137,12 @@ Public Class HandsetConfigFileJobTests
                    Ctl("BtnAlarmRoutingMaximal").PerformClick()
                    Assert.Equal("535297998", c1.AlarmReason1)
                    Assert.Equal("11009794", c1.AlarmReason2)
+
+                   ' A reason bit with no box (bit 0) stays when the destinations are only looked at.
+                   c1.AlarmReason2 = "11009795"
+                   Ctl("ListBox1").SelectedIndex = 0
+                   Ctl("ListBox1").SelectedIndex = 1
+                   Assert.Equal("11009795", c1.AlarmReason2)
                End Sub)
     End Sub
 

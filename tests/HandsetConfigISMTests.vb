@@ -41,6 +41,7 @@ Public Class HandsetConfigISMTests
             form.Invoke(Sub()
                             Member(form, "TxtDeviceAccessPW").Text = "ABCDE"
                             Member(form, "txtDeviceName").Text = "Erika Muster"
+                            Member(form, "KX7Out").PosixTimeZone = "NDEF-02"
                             Member(form, "DisableButtons")
                             Member(form, "SetAllSMSToUnAckOrUnack", False)
                             Member(form, "SendConfigViaISM")
@@ -53,8 +54,14 @@ Public Class HandsetConfigISMTests
                             Member(form, "ReadConfigViaISM")
                         End Sub)
             Assert.Equal("The job was successful.", JobEndMessage(60))
-            Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %"},
-                         form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text}))
+            Assert.Equal({"Erika Muster", "ISM config job state : JOB_SUCCESS", "100 %", "6"},
+                         form.Invoke(Function() {Member(form, "txtDeviceName").Text, Member(form, "ISMToolStripStateLabel").Text, Member(form, "ISMToolStripLabel").Text,
+                                                 Member(form, "CbxTimeZone").SelectedIndex.ToString()}))
+            ' A setting changed after the read is marked for sending again.
+            Assert.False(form.Invoke(Function()
+                                         Member(form, "ChkAllwaysHandsFree").Checked = Not Member(form, "ChkAllwaysHandsFree").Checked
+                                         Return Member(form, "ChkProgressKX7").Checked
+                                     End Function))
 
             ' Job 3: Service Stick > Delete config, OK: the handset ignores a wrong password, then deletes with the right one.
             For Each pair In {({"WRONG2", "The job failed. Is the password right?"}), ({"ABCDE", "The job was successful."})}

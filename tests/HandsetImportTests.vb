@@ -94,6 +94,16 @@ Public Class HandsetImportTests
                                          "JOIN [dbo].[PhoneGXVoice] v ON v.PhoneBookVoice_ID = b.PhoneBookSlots_ID ORDER BY b.slot")
                 Assert.Equal({"1|+4989111|1|0|A||1|1|1", "2|+4989222|0|1|1|12|0|0|2", "16|+4989616|0|0|0||0|0|3"},
                              slots.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+
+                ' The same file again: a second Device row, and the new configurations hang on it.
+                Xdotool("key Return")
+                Click(window, 80, 125)
+                Threading.Thread.Sleep(1500)
+                Xdotool("type --delay 20 """ & Path.Combine(RepoRoot(), "tests", "data", "HandsetImport-saved.xml") & """")
+                Xdotool("key Return")
+                WaitFor(Function() server.Count("PhoneGXVoice") = 12, "the second import did not reach the last slot")
+                Assert.Equal({"1|2", "2|2"}, server.Query("SELECT Device_ID, COUNT(*) FROM [dbo].[Configuration] GROUP BY Device_ID ORDER BY Device_ID").
+                             Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
