@@ -18,12 +18,11 @@ Public Class Autoupdate
 
     Private Async Sub CheckForUpdate(strUri As String)
         Dim result As String
-        Dim client As HttpClient = SharedClient
         Dim address As Uri = New Uri(strUri)
         result = "0"
 
         Try
-            result = Await client.GetStringAsync(strUri)
+            result = Await SharedClient.GetStringAsync(strUri)
         Catch ex As Exception
             RaiseEvent ErrorOnAutoUpdate(ex.Message)
             Return
@@ -34,12 +33,11 @@ Public Class Autoupdate
     End Sub
 
     Private Async Sub DownloadFile(strUri As String, Filename As String)
-        Dim client As HttpClient = SharedClient
         Dim address As Uri = New Uri(strUri)
         Dim asyncData As Stream
 
         Try
-            asyncData = Await client.GetStreamAsync(address)
+            asyncData = Await SharedClient.GetStreamAsync(address)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
