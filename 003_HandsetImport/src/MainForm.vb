@@ -879,8 +879,7 @@ Public Class MainForm
             Exit Sub
         End Try
 
-        ' State 0 is ConnectionState.Closed.
-        If sqlconn.State = 0 Then
+        If sqlconn.State = ConnectionState.Closed Then
             Me.Invoke(New MethodInvoker(Sub() Cursor = Cursors.Default))
             Exit Sub
         End If
