@@ -72,10 +72,13 @@ Public Class HandsetImportTests
             Try
                 Dim window = WaitForWindow("Handset XML Import")
                 Threading.Thread.Sleep(1000)
-                Click(window, 80, 125)          ' Open file for import
-                Threading.Thread.Sleep(1500)
-                Xdotool("type --delay 20 """ & Path.Combine(RepoRoot(), "tests", "data", "HandsetImport-saved.xml") & """")
-                Xdotool("key Return")
+                Dim openForImport = Sub()
+                                        Click(window, 80, 125)          ' Open file for import
+                                        Threading.Thread.Sleep(1500)
+                                        Xdotool("type --delay 20 """ & Path.Combine(RepoRoot(), "tests", "data", "HandsetImport-saved.xml") & """")
+                                        Xdotool("key Return")
+                                    End Sub
+                openForImport()
                 WaitFor(Function() server.Count("PhoneGXVoice") = 6, "the import did not reach the last slot")
 
                 Dim device = server.Query("SELECT Device_ID, BS, NE1 FROM [dbo].[Device]")
@@ -97,10 +100,7 @@ Public Class HandsetImportTests
 
                 ' The same file again: a second Device row, and the new configurations hang on it.
                 Xdotool("key Return")
-                Click(window, 80, 125)
-                Threading.Thread.Sleep(1500)
-                Xdotool("type --delay 20 """ & Path.Combine(RepoRoot(), "tests", "data", "HandsetImport-saved.xml") & """")
-                Xdotool("key Return")
+                openForImport()
                 WaitFor(Function() server.Count("PhoneGXVoice") = 12, "the second import did not reach the last slot")
                 Assert.Equal({"1|2", "2|2"}, server.Query("SELECT Device_ID, COUNT(*) FROM [dbo].[Configuration] GROUP BY Device_ID ORDER BY Device_ID").
                              Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
