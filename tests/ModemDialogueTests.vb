@@ -56,6 +56,10 @@ Public Class ModemDialogueTests
             Assert.True(port.Openport())
             port.RevokeModem("", True)
             WaitFor(Function() ready, "init without PIN")
+            ' An init command after a finished init runs the whole init again.
+            ready = False
+            port.CommandHandler("", MessageType.InitCommand)
+            WaitFor(Function() ready, "a second init")
             port.Closeport()
         End Using
 

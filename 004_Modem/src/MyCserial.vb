@@ -220,7 +220,7 @@ Public Class MyCserial
                 SenddataWithCrLf(line)
             Case MessageType.InitCommand
                 MyStatus = Status.INIT
-                InitModem("", False)
+                InitModem("", True)
             Case MessageType.Command
                 SenddataWithCrLf(line)
             Case MessageType.Answer
