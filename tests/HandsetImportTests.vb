@@ -69,6 +69,7 @@ Public Class HandsetImportTests
     <Fact>
     Public Sub OpenFileForImportWritesTheSavedHandsetIntoTheDatabase()
         Using server As New TdsServer, program = StartHandsetImport(server)
+            Dim restarted As Process = Nothing
             Try
                 Dim window = WaitForWindow("Handset XML Import")
                 Threading.Thread.Sleep(1000)
@@ -98,14 +99,22 @@ Public Class HandsetImportTests
                 Assert.Equal({"1|+4989111|1|0|A||1|1|1", "2|+4989222|0|1|1|12|0|0|2", "16|+4989616|0|0|0||0|0|3"},
                              slots.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
 
-                ' The same file again: a second Device row, and the new configurations hang on it.
-                Xdotool("key Return")
+                ' The same file again, after a new start that reads back the password, which isn't
+                ' stored as plain text: a second Device row, and the new configurations hang on it.
+                Dim home = program.StartInfo.EnvironmentVariables("HOME")
+                Assert.DoesNotContain(">secret<", File.ReadAllText(SettingsFile(home, "HandsetImport", "Settings")))
+                program.Kill()
+                program.WaitForExit()
+                restarted = Start("HandsetImport.exe", home)
+                window = WaitForWindow("Handset XML Import")
+                Threading.Thread.Sleep(1000)
                 openForImport()
                 WaitFor(Function() server.Count("PhoneGXVoice") = 12, "the second import did not reach the last slot")
                 Assert.Equal({"1|2", "2|2"}, server.Query("SELECT Device_ID, COUNT(*) FROM [dbo].[Configuration] GROUP BY Device_ID ORDER BY Device_ID").
                              Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
             Finally
                 If Not program.HasExited Then program.Kill()
+                If restarted IsNot Nothing AndAlso Not restarted.HasExited Then restarted.Kill()
             End Try
         End Using
     End Sub

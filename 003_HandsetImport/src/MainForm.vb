@@ -67,6 +67,12 @@ Public Class MainForm
         csb.InitialCatalog = GetSetting(MyAppName, "Settings", "Database", "")
         csb.DataSource = GetSetting(MyAppName, "Settings", "Serveraddress", ".\SQLEXPRESS")
         csb.Password = GetSetting(MyAppName, "Settings", "SAPasswd", "<password>")
+        Try
+            csb.Password = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(csb.Password), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            ' The default, and a password stored as plain text by an earlier version, are used as
+            ' they are. Filling the box below stores it protected.
+        End Try
         csb.UserID = GetSetting(MyAppName, "Settings", "Username", "sa")
         ' Checking the Windows radio fires its handler and unchecks the SQL radio, whose handler
         ' disables the user and password boxes. SQL auth is already checked in the designer, so
@@ -784,11 +790,12 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Updates csb and writes the registry on every change, like the user name.
+    ''' Updates csb and writes the registry on every change, like the user name, but encrypted for
+    ''' the current Windows user (DPAPI) instead of as plain text.
     ''' </summary>
     Private Sub TxtSAPasswd_TextChanged(sender As Object, e As EventArgs) Handles txtSAPasswd.TextChanged
         csb.Password = txtSAPasswd.Text
-        SaveSetting(MyAppName, "Settings", "SAPasswd", txtSAPasswd.Text)
+        SaveSetting(MyAppName, "Settings", "SAPasswd", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(txtSAPasswd.Text), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
     End Sub
 
     ''' <summary>
